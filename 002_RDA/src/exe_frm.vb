@@ -118,7 +118,7 @@ Public Class exe_frm
         Me.MaximumSize = New System.Drawing.Size(550, 500)
 
         GroupBox1.Visible = True
-        Application.DoEvents()
+        My.Application.DoEvents()
 
 
         btn_process.Enabled = False
@@ -126,7 +126,7 @@ Public Class exe_frm
         Me.Cursor = Cursors.WaitCursor
         btn_close.Enabled = False
         btn_process.Enabled = False
-        Application.DoEvents()
+        My.Application.DoEvents()
 
         Dim cmd_line As String = ""
         Dim database_dir As String = ""
@@ -165,7 +165,7 @@ Public Class exe_frm
         MyDos.StandardInput.WriteLine("""" & My.Settings.app_path & "\do.bat""")
         ' The exit makes cmd end after do.bat, which raises Exited and ends the wait loop.
         MyDos.StandardInput.WriteLine("exit")
-        Application.DoEvents() '讓image和Text可即時更新
+        My.Application.DoEvents() '讓image和Text可即時更新
         MyDos.BeginOutputReadLine()
 
         ' The wait ends when myProcess_Exited sets eventHandled. DoEvents keeps the log and the
@@ -173,7 +173,7 @@ Public Class exe_frm
         Do While Not eventHandled
             elapsedTime += 100
             If elapsedTime > 90000000000L Then Exit Do
-            Application.DoEvents()
+            My.Application.DoEvents()
             Thread.Sleep(100)
         Loop
 
