@@ -1,0 +1,17 @@
+Namespace My
+
+    Partial Friend NotInheritable Class MySettings
+
+        ''' <summary>
+        ''' Mono writes a setting that still holds its default as an empty value, which the next
+        ''' start reads in place of the default. Setting each value before the save has it written
+        ''' as it is.
+        ''' </summary>
+        Private Sub MySettings_SettingsSaving(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each value As System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+        End Sub
+
+    End Class
+End Namespace
