@@ -33,14 +33,17 @@ Public Class Dialogs
                 ' answered by the next tick.
                 busy = f
                 f.BeginInvoke(New MethodInvoker(Sub()
-                                                    If TypeOf answer Is [Delegate] Then
-                                                        DirectCast(answer, [Delegate]).DynamicInvoke(f)
-                                                    ElseIf answer IsNot Nothing Then
-                                                        Find(f, CStr(answer)).PerformClick()
-                                                    Else
-                                                        f.Close()
-                                                    End If
-                                                    busy = Nothing
+                                                    Try
+                                                        If TypeOf answer Is [Delegate] Then
+                                                            DirectCast(answer, [Delegate]).DynamicInvoke(f)
+                                                        ElseIf answer IsNot Nothing Then
+                                                            Find(f, CStr(answer)).PerformClick()
+                                                        Else
+                                                            f.Close()
+                                                        End If
+                                                    Finally
+                                                        busy = Nothing
+                                                    End Try
                                                 End Sub))
                 Exit For
             End If

@@ -16,4 +16,40 @@ Public Module Program
         End Using
         Return main
     End Function
+
+    ''' <summary>Opens 參數設定 and runs the steps on it, answering the message boxes they show.</summary>
+    Public Function Options(ByVal main As RDA.main_frm, ByVal steps As Action(Of RDA.setting_frm)) As Dialogs
+        Dim dialogs As New Dialogs(Sub(f) steps(f))
+        main.option_TSM.PerformClick()
+        dialogs.Dispose()
+        Return dialogs
+    End Function
+
+    ''' <summary>Runs a conversion from its 執行 menu item as a user does: 執行, then 關閉.</summary>
+    Public Function Convert(ByVal item As ToolStripMenuItem) As RDA.exe_frm
+        Dim exe As RDA.exe_frm = Nothing
+        Using dialogs As New Dialogs(Sub(f)
+                                         exe = f
+                                         exe.btn_process.PerformClick()
+                                         ' The shell's last lines may reach the log after it has ended.
+                                         Dim until As Date = Now.AddSeconds(1)
+                                         Do While Now < until
+                                             Application.DoEvents()
+                                         Loop
+                                         exe.btn_close.PerformClick()
+                                     End Sub)
+            item.PerformClick()
+        End Using
+        Return exe
+    End Function
+
+    ''' <summary>A new folder holding copies of the named sample files.</summary>
+    Public Function Samples(ParamArray names() As String) As String
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(dir)
+        For Each name As String In names
+            IO.File.Copy(IO.Path.Combine(Folder, "samples", name), IO.Path.Combine(dir, name))
+        Next
+        Return dir
+    End Function
 End Module

@@ -1,18 +1,12 @@
 Imports System.IO
 
 Public Class SettingTests
-    Private Shared Function NewFolder() As String
-        Dim dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(dir)
-        Return dir
-    End Function
-
     <Fact>
     Public Sub Picking_a_folder_then_a_file_saves_it_and_enables_the_menus()
         Dim main As RDA.main_frm = Start()
         Dim old As String = Path.Combine(Folder, "rpt", "old.sys.err")
         File.WriteAllText(old, "")
-        Dim dir As String = NewFolder()
+        Dim dir As String = Samples()
         Dim file_name As String = Path.Combine(dir, "a.mrc")
         File.WriteAllText(file_name, "")
         Using dialogs As New Dialogs(Sub(f)
@@ -44,7 +38,7 @@ Public Class SettingTests
     <Fact>
     Public Sub A_path_that_no_longer_exists_is_cleared_and_refused()
         Dim main As RDA.main_frm = Start()
-        RDA.My.Settings.target_file_path = Path.Combine(NewFolder(), "gone.mrc")
+        RDA.My.Settings.target_file_path = Path.Combine(Samples(), "gone.mrc")
         Dim fold As New RDA.fold_frm()
         fold.Show()
         Assert.True(fold.rdn_file.Checked)
@@ -54,14 +48,6 @@ Public Class SettingTests
         fold.Close()
         main.Close()
     End Sub
-
-    ''' <summary>Opens 參數設定 and runs the steps on it, answering the message boxes they show.</summary>
-    Private Shared Function Options(ByVal main As RDA.main_frm, ByVal steps As Action(Of RDA.setting_frm)) As Dialogs
-        Dim dialogs As New Dialogs(Sub(f) steps(f))
-        main.option_TSM.PerformClick()
-        dialogs.Dispose()
-        Return dialogs
-    End Function
 
     <Fact>
     Public Sub Saved_options_come_back_and_closing_writes_the_ini_and_the_codes()
