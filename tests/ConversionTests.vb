@@ -3,14 +3,6 @@ Imports System.IO
 Public Class ConversionTests
     Private Shared ReadOnly Bytes As Text.Encoding = Text.Encoding.GetEncoding(28591)
 
-    ''' <summary>The main window with a file or a folder as its target.</summary>
-    Private Shared Function Target(ByVal path As String) As RDA.main_frm
-        Dim main As RDA.main_frm = Start()
-        If Directory.Exists(path) Then RDA.My.Settings.target_folder_path = path Else RDA.My.Settings.target_file_path = path
-        main.exe_enable()
-        Return main
-    End Function
-
     <Fact>
     Public Sub I2m_writes_the_mnemonic_text_and_its_reports()
         Dim iso As String = Path.Combine(Samples("utf8.iso"), "utf8.iso")

@@ -17,6 +17,15 @@ Public Module Program
         Return main
     End Function
 
+    ''' <summary>The main window with a file or a folder chosen, as 確定 of 選擇目錄或檔案 leaves it.</summary>
+    Public Function Target(ByVal path As String) As RDA.main_frm
+        Dim main As RDA.main_frm = Start()
+        If IO.Directory.Exists(path) Then RDA.My.Settings.target_folder_path = path Else RDA.My.Settings.target_file_path = path
+        main.Delete_rpt_log_files()
+        main.exe_enable()
+        Return main
+    End Function
+
     ''' <summary>Opens 參數設定 and runs the steps on it, answering the message boxes they show.</summary>
     Public Function Options(ByVal main As RDA.main_frm, ByVal steps As Action(Of RDA.setting_frm)) As Dialogs
         Dim dialogs As New Dialogs(Sub(f) steps(f))

@@ -394,6 +394,7 @@ Public Partial Class main_frm
   End Function
 
   Function get_file_name(ByVal filename As String) As String
+    filename = filename.Replace("/", "\")
     Dim position As Integer = 0
     Do
       position = filename.IndexOf("\")
