@@ -10,6 +10,8 @@ Public Module Program
         RDA.My.Settings.Reset()
         RDA.My.Settings.Saw = "yes"
         RDA.My.Settings.Setting_First_run = "yes"
+        ' No update server answers here, as when it is down.
+        RDA.My.Settings.update_server = "http://127.0.0.1:1/"
         Dim main As RDA.main_frm = RDA.My.MyProject.Forms.main_frm
         Using dialogs As New Dialogs(answers)
             main.Show()

@@ -497,7 +497,7 @@ Public Partial Class main_frm
   Private Function readUpdate(ByVal b As Boolean) As Boolean
     Try
       Dim req As WebRequest = _
-      WebRequest.Create("http://rda-update.example/aleph-cgi/top/rda_update.cgi?version=" & My.Application.Info.Version.ToString)
+      WebRequest.Create(My.Settings.update_server & "aleph-cgi/top/rda_update.cgi?version=" & My.Application.Info.Version.ToString)
       Dim reader As StreamReader = _
       New StreamReader(req.GetResponse().GetResponseStream(), System.Text.Encoding.Default)
       Dim lines() As String = reader.ReadToEnd().Trim.Split(Chr(10))
@@ -554,7 +554,7 @@ Public Partial Class main_frm
   Private Function DoUpdate(ByVal URL As String) As Boolean
     Dim setup_exe_name As String = "PELNONO_RDA_setup.exe"
     If URL.Trim.Length = 0 Then
-      URL = "http://rda-update.example/" & setup_exe_name
+      URL = My.Settings.update_server & setup_exe_name
     End If
     Try
       Dim req As WebRequest = WebRequest.Create(URL)
@@ -628,6 +628,8 @@ Public Partial Class main_frm
 
       'End application
       Me.Close()
+      ' Closed from the check window's modal loop, Mono's main loop would not end with the form.
+      Application.Exit()
       Return True
     Catch ex As Exception
       MessageBox.Show(ex.ToString)

@@ -770,6 +770,18 @@ Namespace My
                 Me("Setting_autoupdate_delayed") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://rda-update.example/")>  _
+        Public Property update_server() As String
+            Get
+                Return CType(Me("update_server"),String)
+            End Get
+            Set
+                Me("update_server") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
