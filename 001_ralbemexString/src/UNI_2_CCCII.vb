@@ -142,6 +142,7 @@ Public Class UNI_2_CCCII
                 Next
             Else
                 line_hash = ""
+                count += 1
             End If
         Next
         ' "$" introduces subfield codes in these records, so it is written out in words.

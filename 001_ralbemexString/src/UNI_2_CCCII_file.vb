@@ -142,6 +142,7 @@ Public Class UNI_2_CCCII_file
                 Next
             Else
                 line_hash = ""
+                count += 1
             End If
         Next
         ' "$" marks subfield codes in these records, so it is spelled out in the result.

@@ -234,6 +234,8 @@ Public Class View_List
                                 If necessary_hashTable.ContainsKey(subtitle) Then
                                     necessary_str = necessary_str.Replace(necessary_hashTable(subtitle) & ",", "")
                                 End If
+                                ' A tag configured only as a wildcard, such as 650 under "6XX", is looked up there.
+                                If Not subcode_hashTable.ContainsKey(subtitle) Then subtitle = tag_2.Substring(0, 1) & "XX" & subcode
 
                                 If subcode_hashTable.ContainsKey(subtitle) Then
                                     data_line = seq_line.Substring(1)
@@ -423,6 +425,8 @@ Public Class View_List
                                 If necessary_hashTable.ContainsKey(subtitle) Then
                                     necessary_str = necessary_str.Replace(necessary_hashTable(subtitle) & ",", "")
                                 End If
+                                ' A tag configured only as a wildcard, such as 650 under "6XX", is looked up there.
+                                If Not subcode_hashTable.ContainsKey(subtitle) Then subtitle = tag_2.Substring(0, 1) & "XX" & subcode
 
                                 If subcode_hashTable.ContainsKey(subtitle) Then
                                     data_line = seq_line.Substring(1)
@@ -806,6 +810,8 @@ Public Class View_List
                                 If necessary_hashTable.ContainsKey(subtitle) Then
                                     necessary_str = necessary_str.Replace(necessary_hashTable(subtitle) & ",", "")
                                 End If
+                                ' A tag configured only as a wildcard, such as 650 under "6XX", is looked up there.
+                                If Not subcode_hashTable.ContainsKey(subtitle) Then subtitle = tag_2.Substring(0, 1) & "XX" & subcode
 
                                 If subcode_hashTable.ContainsKey(subtitle) Then
                                     data_line = seq_line.Substring(1)

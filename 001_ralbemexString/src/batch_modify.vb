@@ -105,6 +105,7 @@ Public Class batch_modify
         ' first source field yielding a nonblank value is copied to every target, and no later
         ' source is tried.
         For Each h_str As String In para.Split("#")
+            tmp_ret_str = ""
             Dim h_array() As String = h_str.Split("=")
             Dim sub_array() As String = h_array(0).Split(";")
             For Each str2 As String In sub_array(0).Split("-")

@@ -344,7 +344,7 @@ Public Class book
             For j As Integer = 0 To para_list.Length - 1
 
                 If j = 0 Then
-                    str1 = para_list(j)
+                    str1 = para_list(j).Replace(vbLf, "")
                 ElseIf j = 1 Then
                     str3 = para_list(j)
                     str2 = (str1 & str3).Replace(vbLf, "").Replace(vbCr, "")

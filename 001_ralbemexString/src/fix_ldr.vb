@@ -110,7 +110,7 @@ Public Class fix_ldr
                     ' Replace rewrites every occurrence of that line text in the output built so
                     ' far, not only the one in this record.
                     record = record.Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code _
-                    & vbCrLf & str_chk_ldr).Replace("\", " ") & vbCrLf)
+                    ).Replace("\", " ") & vbCrLf & str_chk_ldr & vbCrLf)
                 Else
                     record = record.Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code _
                     ).Replace("\", " ") & vbCrLf)
@@ -155,6 +155,12 @@ Public Class fix_ldr
                             ' Uses the numbered text so that the later Replace finds the line as
                             ' it now appears in record.
                             str_chk_ldr = N_str.Replace("XXXX", Format(rdc_no, "0000"))
+                            ' The line stays a field of the record, so it is counted like the others below.
+                            rec_fld = If((S_rdc & "   ").Substring(8, 1) = "$", (S_rdc.Substring(6, 2).Replace("\", " ") & S_rdc.Substring(8)).Replace("$", SUBFLD), S_rdc.Substring(6).Replace("\", " ")) & FLDEND
+                            rec_fld = rec_fld.Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€")
+                            ldr_line += TagCode & Format(enc.GetBytes(rec_fld).Length, "0000") & Format(rdc_len, "00000")
+                            rdc_len = rdc_len + enc.GetBytes(rec_fld).Length
+                            fld_bef = fld_bef & F_str & rec_fld
                         End If
                         cut_rec_no = R_N
                         cmarc_chk = True
@@ -176,6 +182,8 @@ Public Class fix_ldr
                                 ' becomes the subfield delimiter, including a "$" inside the data.
                                 rec_fld = (S_rdc.Substring(6, 2).Replace("\", " ") & S_rdc.Substring(8)).Replace("$", SUBFLD) & FLDEND
                             End If
+                            ' Counted as the one character marc2iso.c writes for each.
+                            rec_fld = rec_fld.Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€")
                             ' Directory entry = tag + 4-digit length + 5-digit offset from the
                             ' base address, measured in bytes of enc. Example: "10", delimiter,
                             ' "aTitle", field end is 10 bytes, giving "24500100000" as the first
@@ -203,7 +211,7 @@ Public Class fix_ldr
             Loop
 
             If ldr_exist = True Then
-                record = record.Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code & vbCrLf & str_chk_ldr).Replace("\", " ") & vbCrLf)
+                record = record.Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code).Replace("\", " ") & vbCrLf & str_chk_ldr & vbCrLf)
             Else
                 record = record.Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code).Replace("\", " ") & vbCrLf)
             End If
@@ -536,9 +544,8 @@ Public Class fix_ldr
         Dim chk_end As Boolean = False
         Dim filter_small As Boolean = False
         Dim c As Integer = 0
-        ' marc_new is the same array as marc_str. Writes stay in place because l_c never passes
-        ' R_N.
-        Dim marc_new() As String = marc_str
+        ' marc_new is a copy, so the caller's array changes only when a line is deleted.
+        Dim marc_new() As String = marc_str.Clone()
         Dim l_c As Integer = 0
         Dim arr_tag As String
         Dim a_fld() As String
@@ -797,7 +804,7 @@ Public Class fix_ldr
         Dim fld_code_only As String = ""
         For R_N As Integer = 0 To marc_str.Length - 1
             If fld_rg.IsMatch(marc_str(R_N)) = True Then
-                e = ""
+                e = marc_str(R_N)
                 n_fld = marc_str(R_N)
                 If Not n_fld.Trim() = "" Then
                     subcode = ""

@@ -69,6 +69,7 @@ Public Class get_author_con
         Dim marc_subcode As String = ""
         Dim out_str As String = ""
         model = modelx
+        msg = ""
         marc_subcode = get_subcode_data(marc_str)
         If marc_subcode.Trim <> "" Then
             out_str = marc_subcode

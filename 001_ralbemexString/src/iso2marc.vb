@@ -110,7 +110,7 @@ Public Class iso2marc
         strr = iso_str.Split(vbCr)
         For i As Integer = 0 To strr.Length - 1
             If Trim(strr(i)) <> "" Then
-                strtag = strr(0).ToString.Replace(vbCrLf, "").Trim()
+                strtag = strr(i).ToString.Replace(vbCrLf, "").Trim()
                 strFlag = get_marc(strtag)
             End If
             If Not strFlag.Trim.Equals("") Then

@@ -473,7 +473,7 @@ Public Class label
                 tmp = sa.Split(";")
                 For cx As Integer = 0 To tmp.Length - 1
                     If cx = 0 Then
-                        iisbd = tmp(cx)
+                        iisbd = tmp(cx).Replace(vbLf, "")
                         If Not repair_hashTable.ContainsKey(iisbd) Then
                             repair_hashTable.Add(iisbd, iisbd)
                         End If
