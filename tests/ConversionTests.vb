@@ -1,8 +1,6 @@
 Imports System.IO
 
 Public Class ConversionTests
-    Private Shared ReadOnly Bytes As Text.Encoding = Text.Encoding.GetEncoding(28591)
-
     <Fact>
     Public Sub I2m_writes_the_mnemonic_text_and_its_reports()
         Dim iso As String = Path.Combine(Samples("utf8.iso"), "utf8.iso")

@@ -2,7 +2,6 @@ Imports System.Text
 Imports ralbemex.String
 
 Public Class LibraryTests
-    Private Shared ReadOnly Bytes As Encoding = Encoding.GetEncoding(28591)
     Private Shared ReadOnly Leader As String = "=LDR  00000nam a2200000 a 4500"
     ''' <summary>The CCCII tables that ship in the program's parameter folder.</summary>
     Private Shared ReadOnly Cccii_table As String = String.Join("#", IO.File.ReadAllLines(IO.Path.Combine(Folder, "para", "CCCII_2_UTF8.txt")))

@@ -1,11 +1,14 @@
-''' <summary>
-''' The program as a later start has it: a fresh set of settings with the notice already agreed
-''' to, and a new main window shown, its load run.
-''' </summary>
+''' <summary>The program as the tests start and drive it, from the folder it runs in.</summary>
 Public Module Program
     Public ReadOnly Folder As String = Application.StartupPath
+    ''' <summary>One character a byte, to read and write files with their bytes kept.</summary>
+    Public ReadOnly Bytes As Text.Encoding = Text.Encoding.GetEncoding(28591)
 
-    Public Function Start(ParamArray answers() As Object) As RDA.main_frm
+    ''' <summary>
+    ''' The program as a later start has it: a fresh set of settings with the notice already
+    ''' agreed to, and a new main window shown, its load run.
+    ''' </summary>
+    Public Function Start() As RDA.main_frm
         RDA.My.MyProject.Forms.main_frm.Dispose()
         RDA.My.Settings.Reset()
         RDA.My.Settings.Saw = "yes"
@@ -13,7 +16,7 @@ Public Module Program
         ' No update server answers here, as when it is down.
         RDA.My.Settings.update_server = "http://127.0.0.1:1/"
         Dim main As RDA.main_frm = RDA.My.MyProject.Forms.main_frm
-        Using dialogs As New Dialogs(answers)
+        Using dialogs As New Dialogs()
             main.Show()
         End Using
         Return main

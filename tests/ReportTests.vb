@@ -1,8 +1,6 @@
 Imports System.IO
 
 Public Class ReportTests
-    Private Shared ReadOnly Bytes As Text.Encoding = Text.Encoding.GetEncoding(28591)
-
     ''' <summary>The report window the last click opened.</summary>
     Private Shared Function Shown() As RDA.rpt_frm
         Dim report As RDA.rpt_frm = Application.OpenForms.OfType(Of RDA.rpt_frm)().Last()
