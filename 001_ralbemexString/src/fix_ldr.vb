@@ -156,11 +156,13 @@ Public Class fix_ldr
                             ' it now appears in record.
                             str_chk_ldr = N_str.Replace("XXXX", Format(rdc_no, "0000"))
                             ' The line stays a field of the record, so it is counted like the others below.
-                            rec_fld = If((S_rdc & "   ").Substring(8, 1) = "$", (S_rdc.Substring(6, 2).Replace("\", " ") & S_rdc.Substring(8)).Replace("$", SUBFLD), S_rdc.Substring(6).Replace("\", " ")) & FLDEND
-                            rec_fld = rec_fld.Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€")
-                            ldr_line += TagCode & Format(enc.GetBytes(rec_fld).Length, "0000") & Format(rdc_len, "00000")
-                            rdc_len = rdc_len + enc.GetBytes(rec_fld).Length
-                            fld_bef = fld_bef & F_str & rec_fld
+                            If S_rdc.Length > 6 Then
+                                rec_fld = If((S_rdc & "   ").Substring(8, 1) = "$", (S_rdc.Substring(6, 2).Replace("\", " ") & S_rdc.Substring(8)).Replace("$", SUBFLD), S_rdc.Substring(6).Replace("\", " ")) & FLDEND
+                                rec_fld = rec_fld.Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€")
+                                ldr_line += TagCode & Format(enc.GetBytes(rec_fld).Length, "0000") & Format(rdc_len, "00000")
+                                rdc_len = rdc_len + enc.GetBytes(rec_fld).Length
+                                fld_bef = fld_bef & F_str & rec_fld
+                            End If
                         End If
                         cut_rec_no = R_N
                         cmarc_chk = True
