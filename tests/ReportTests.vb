@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 
 Public Class ReportTests
     ''' <summary>The report window the last click opened.</summary>
@@ -7,6 +8,15 @@ Public Class ReportTests
         report.Close()
         Return report
     End Function
+
+    ''' <summary>A left click on a file's row of the list, as the mouse gives it.</summary>
+    Private Shared Sub Click(ByVal pick As RDA.use_file_frm, ByVal row As Integer)
+        Dim cell As System.Drawing.Rectangle = pick.dgv_file.GetCellDisplayRectangle(pick.dgv_file.Columns("col_file").Index, row, False)
+        Dim press As New MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0)
+        For Each name As String In {"OnMouseDown", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pick.dgv_file, {press})
+        Next
+    End Sub
 
     <Fact>
     Public Sub Single_file_reports_show_what_the_conversions_wrote()
@@ -46,9 +56,7 @@ Public Class ReportTests
                                          For Each row As DataGridViewRow In pick.dgv_file.Rows
                                              listed.Add(CStr(row.Cells("col_file").Value))
                                          Next
-                                         ' A row entered anew, as a click on it does, is the one 檢視 shows.
-                                         pick.dgv_file.CurrentCell = Nothing
-                                         pick.dgv_file.CurrentCell = pick.dgv_file.Rows(listed.IndexOf("bad.iso")).Cells(0)
+                                         Click(pick, listed.IndexOf("bad.iso"))
                                          pick.btn_view.PerformClick()
                                      End Sub)
             main.ISO2709解析錯誤TSM.PerformClick()
@@ -57,9 +65,27 @@ Public Class ReportTests
         Dim report As RDA.rpt_frm = Shown()
         Assert.Equal("record 1: " & bad.TrimEnd(ChrW(29)) & vbCrLf, report.rtb_log.Text)
         Using dialogs As New Dialogs(Sub(f)
+                                         ' The one row listed, current as the list opens.
                                          Dim pick As RDA.use_file_frm = f
-                                         pick.dgv_file.CurrentCell = Nothing
-                                         pick.dgv_file.CurrentCell = pick.dgv_file.Rows(0).Cells(0)
+                                         Click(pick, 0)
+                                         pick.btn_view.PerformClick()
+                                     End Sub)
+            main.無欄位245的清單TSM.PerformClick()
+        End Using
+        Assert.Contains("<li>record 3: =008  ", Shown().rtb_log.Text)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A_cancelled_list_leaves_the_next_report_whole()
+        Dim main As RDA.main_frm = Target(Samples("utf8.iso", "not_iso.txt"))
+        Convert(main.i2m_TSM)
+        Using dialogs As New Dialogs("btn_close")
+            main.ISO2709解析錯誤TSM.PerformClick()
+        End Using
+        Using dialogs As New Dialogs(Sub(f)
+                                         Dim pick As RDA.use_file_frm = f
+                                         Click(pick, 0)
                                          pick.btn_view.PerformClick()
                                      End Sub)
             main.無欄位245的清單TSM.PerformClick()

@@ -13,7 +13,7 @@ Public Class use_file_frm
         btn_view.Enabled = False
     End Sub
 
-    Private Sub dgv_file_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_file.RowEnter
+    Private Sub dgv_file_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_file.RowEnter, dgv_file.CellClick
         If eee <> e.RowIndex Then
             file_path = dgv_file.Rows(e.RowIndex).Cells("col_file_path").Value.ToString
             btn_view.Enabled = True
