@@ -29,16 +29,16 @@ Public Class LibraryTests
 
     <Fact>
     Public Sub Leaders_are_rebuilt_from_the_bytes_marc2iso_writes()
-        Dim lines() As String = {Leader, "=001  A1", "=245  10$aPrice {dollar}5"}
+        Dim lines() As String = {Leader, "=001  A{dollar}1", "=245  10$aPrice {dollar}5"}
         Dim fixed As String = New fix_ldr().fix_marc(lines, Bytes, 46)
-        Assert.StartsWith("=LDR  " & Iso(lines).Substring(0, 24) & vbCrLf & "=001  A1" & vbCrLf, fixed)
+        Assert.StartsWith("=LDR  " & Iso(lines).Substring(0, 24) & vbCrLf & "=001  A{dollar}1" & vbCrLf, fixed)
     End Sub
 
     <Fact>
     Public Sub A_record_without_leader_gets_one_counting_its_first_line()
-        Dim fixed As String = New fix_ldr().fix_marc({"=008  200101s2020\\\\ch", "=245  10$aTitle"}, Bytes, 46)
+        Dim fixed As String = New fix_ldr().fix_marc({"=008  200101s2020\\\\ch{dollar}", "=245  10$aTitle"}, Bytes, 46)
         Dim written As String = Iso(fixed.Split({vbCrLf}, StringSplitOptions.None))
-        Assert.Equal("=LDR  " & written.Substring(0, 24) & vbCrLf & "=008  200101s2020\\\\ch" & vbCrLf & "=245  10$aTitle" & vbCrLf, fixed)
+        Assert.Equal("=LDR  " & written.Substring(0, 24) & vbCrLf & "=008  200101s2020\\\\ch{dollar}" & vbCrLf & "=245  10$aTitle" & vbCrLf, fixed)
         Assert.Equal("nam  22", written.Substring(5, 7))
     End Sub
 
@@ -70,6 +70,13 @@ Public Class LibraryTests
         Assert.Equal("=805  \\$bB$aNew$zKeep", lines(1))
         fix.process_cmarc805(lines, "zZ")
         Assert.Equal("=805  \\$bB$aNew$zZ", lines(1))
+    End Sub
+
+    <Fact>
+    Public Sub Each_805_line_gets_the_order_of_its_own_codes()
+        Dim lines() As String = {"=805  \\$zK0", "", "=805  \\$aOldA$zK1"}
+        Call New fix_ldr().process_cmarc805(lines, "NA", "NB", "NF")
+        Assert.Equal({"=805  \\$aNA$bNB$fNF$zK0", "", "=805  \\$bNB$fNF$aNA$zK1"}, lines)
     End Sub
 
     <Fact>

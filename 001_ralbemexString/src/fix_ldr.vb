@@ -157,8 +157,7 @@ Public Class fix_ldr
                             str_chk_ldr = N_str.Replace("XXXX", Format(rdc_no, "0000"))
                             ' The line stays a field of the record, so it is counted like the others below.
                             If S_rdc.Length > 6 Then
-                                rec_fld = If((S_rdc & "   ").Substring(8, 1) = "$", (S_rdc.Substring(6, 2).Replace("\", " ") & S_rdc.Substring(8)).Replace("$", SUBFLD), S_rdc.Substring(6).Replace("\", " ")) & FLDEND
-                                rec_fld = rec_fld.Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€")
+                                rec_fld = If((S_rdc & "   ").Substring(8, 1) = "$", (S_rdc.Substring(6, 2).Replace("\", " ") & S_rdc.Substring(8)).Replace("$", SUBFLD).Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€"), S_rdc.Substring(6).Replace("\", " ")) & FLDEND
                                 ldr_line += TagCode & Format(enc.GetBytes(rec_fld).Length, "0000") & Format(rdc_len, "00000")
                                 rdc_len = rdc_len + enc.GetBytes(rec_fld).Length
                                 fld_bef = fld_bef & F_str & rec_fld
@@ -183,9 +182,9 @@ Public Class fix_ldr
                                 ' Indicators get "\" turned into blanks. Every "$" in the field
                                 ' becomes the subfield delimiter, including a "$" inside the data.
                                 rec_fld = (S_rdc.Substring(6, 2).Replace("\", " ") & S_rdc.Substring(8)).Replace("$", SUBFLD) & FLDEND
+                                ' Counted as the one character marc2iso.c writes for each, in data fields only.
+                                rec_fld = rec_fld.Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€")
                             End If
-                            ' Counted as the one character marc2iso.c writes for each.
-                            rec_fld = rec_fld.Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€")
                             ' Directory entry = tag + 4-digit length + 5-digit offset from the
                             ' base address, measured in bytes of enc. Example: "10", delimiter,
                             ' "aTitle", field end is 10 bytes, giving "24500100000" as the first
@@ -718,6 +717,7 @@ Public Class fix_ldr
                 ' the line is stored.
                 fld_a = n_fld.Substring(1).Split("$")
                 subcode = ""
+                ct_str = ""
                 e = fld_a(0)
                 If a_check = True Then
                     e = e + "$a" + d805a
