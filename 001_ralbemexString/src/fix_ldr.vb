@@ -157,7 +157,7 @@ Public Class fix_ldr
                             str_chk_ldr = N_str.Replace("XXXX", Format(rdc_no, "0000"))
                             ' The line stays a field of the record, so it is counted like the others below.
                             If S_rdc.Length > 6 Then
-                                rec_fld = If((S_rdc & "   ").Substring(8, 1) = "$", (S_rdc.Substring(6, 2).Replace("\", " ") & S_rdc.Substring(8)).Replace("$", SUBFLD).Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€"), S_rdc.Substring(6).Replace("\", " ")) & FLDEND
+                                rec_fld = iso_field(S_rdc)
                                 ldr_line += TagCode & Format(enc.GetBytes(rec_fld).Length, "0000") & Format(rdc_len, "00000")
                                 rdc_len = rdc_len + enc.GetBytes(rec_fld).Length
                                 fld_bef = fld_bef & F_str & rec_fld
@@ -175,16 +175,8 @@ Public Class fix_ldr
                                     rdc_no = rdc_no + 1
                                     record = record.Replace(N_str, N_str.Replace("XXXX", Format(rdc_no, "0000")))
                                 End If
-                                ' Control field: everything after the tag, with "\" read as a
-                                ' blank.
-                                rec_fld = S_rdc.Substring(6).Replace("\", " ") & FLDEND
-                            Else
-                                ' Indicators get "\" turned into blanks. Every "$" in the field
-                                ' becomes the subfield delimiter, including a "$" inside the data.
-                                rec_fld = (S_rdc.Substring(6, 2).Replace("\", " ") & S_rdc.Substring(8)).Replace("$", SUBFLD) & FLDEND
-                                ' Counted as the one character marc2iso.c writes for each, in data fields only.
-                                rec_fld = rec_fld.Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€")
                             End If
+                            rec_fld = iso_field(S_rdc)
                             ' Directory entry = tag + 4-digit length + 5-digit offset from the
                             ' base address, measured in bytes of enc. Example: "10", delimiter,
                             ' "aTitle", field end is 10 bytes, giving "24500100000" as the first
@@ -219,6 +211,19 @@ Public Class fix_ldr
         End If
 
         Return record
+    End Function
+    ''' <summary>A field line of more than 6 characters as marc2iso.c writes it, ended by FLDEND.</summary>
+    Private Function iso_field(ByVal S_rdc As String) As String
+        If Not (S_rdc & "   ").Substring(8, 1) = "$" Then
+            ' Control field: everything after the tag, with "\" read as a
+            ' blank.
+            Return S_rdc.Substring(6).Replace("\", " ") & FLDEND
+        End If
+        ' Indicators get "\" turned into blanks. Every "$" in the field
+        ' becomes the subfield delimiter, including a "$" inside the data.
+        Dim rec_fld As String = (S_rdc.Substring(6, 2).Replace("\", " ") & S_rdc.Substring(8)).Replace("$", SUBFLD) & FLDEND
+        ' Counted as the one character marc2iso.c writes for each, in data fields only.
+        Return rec_fld.Replace("{Ostrok}G", "￡").Replace("{dollar}", "$").Replace("{Dstrok}{grave}", "€")
     End Function
     ''' <summary>
     ''' Adds "$h[electronic resource]" to each $a of matching lines that have no $h yet, and returns
