@@ -130,6 +130,14 @@ Public Class SettingTests
         Assert.Equal("已勾選使用混合型書目欄位，請輸入混合書目欄位! ", dialogs.Messages(0))
         Assert.Equal("修改基本參數成功! ", dialogs.Messages(1))
         Assert.Contains(vbCrLf & "Setting_HYB=5901  L $$ax" & vbCrLf, File.ReadAllText(Path.Combine(Folder, "para", "RDA_UI.ini")))
+        ' A blank first indicator keeps its place.
+        Options(main, Sub(s)
+                          s.txt_point_HYB.Text = " 1"
+                          s.btn_update.PerformClick()
+                          s.cancel_btn.PerformClick()
+                      End Sub)
+        Assert.Equal(" 1", RDA.My.Settings.Setting_HYB_point)
+        Assert.Contains(vbCrLf & "Setting_HYB=590 1 L $$ax" & vbCrLf, File.ReadAllText(Path.Combine(Folder, "para", "RDA_UI.ini")))
         main.Close()
     End Sub
 End Class

@@ -100,6 +100,7 @@ Partial Class check_update_frm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(584, 362)
         Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.KeyPreview = True
         Me.MaximumSize = New System.Drawing.Size(600, 400)
         Me.MinimumSize = New System.Drawing.Size(600, 400)
         Me.Name = "check_update_frm"

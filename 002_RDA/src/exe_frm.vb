@@ -167,6 +167,9 @@ Public Class exe_frm
         MyDos.StandardInput.WriteLine("exit")
         My.Application.DoEvents() '讓image和Text可即時更新
         MyDos.BeginOutputReadLine()
+        ' The error stream is read too, or a converter that writes much there fills its pipe and
+        ' cmd never ends.
+        MyDos.BeginErrorReadLine()
 
         ' The wait ends when myProcess_Exited sets eventHandled. DoEvents keeps the log and the
         ' output events running while it waits.
@@ -248,6 +251,7 @@ Public Class exe_frm
             ' ReadToEnd blocks until cmd exits, so the merge is finished before the done message
             ' appears.
             copy_p.StandardOutput.ReadToEnd()
+            copy_p.Close()
         End If
         Me.Cursor = Cursors.Default
         MessageBox.Show("執行完畢!", "訊息", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -518,7 +522,7 @@ Public Class exe_frm
         End If
     End Function
 
-    Dim elapsedTime As Integer
+    Dim elapsedTime As Long
     Dim eventHandled As Boolean
 
 

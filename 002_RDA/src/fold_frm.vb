@@ -77,10 +77,16 @@ Public Class fold_frm
 
     Private Sub btn_process_Click(sender As Object, e As EventArgs) Handles btn_process.Click
         ' check_import runs again so that a path removed since it was picked is cleared and the
-        ' settings are updated.
+        ' settings are updated. A path gone by then is not taken: the reports are kept and the
+        ' dialog gives no OK.
         If tbx_file.Text.Trim <> "" Then
 
             check_import()
+            If tbx_file.Text.Trim = "" Then
+                main_frm.exe_enable()
+                Me.DialogResult = Windows.Forms.DialogResult.None
+                Exit Sub
+            End If
             main_frm.Delete_rpt_log_files()
             main_frm.exe_enable()
             Me.Hide()

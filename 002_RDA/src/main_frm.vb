@@ -589,19 +589,23 @@ Public Partial Class main_frm
       StatusFrm.lbInfo.Text &= "  KB/s"
       Application.DoEvents()
       StatusFrm.Show()
-      Do
-        bytesRead = stream.Read(buffer, 0, buffer.Length)
-        outputStream.Write(buffer, 0, bytesRead)
-        binarySize += bytesRead
-        StatusFrm.ProgressBar1.Value = binarySize
-        StatusFrm.lbCaption.Text = binarySize
-        Application.DoEvents()
-      Loop While bytesRead > 0
+      ' Finally closes the streams and the status window when the read or the progress throws too.
+      Try
+        Do
+          bytesRead = stream.Read(buffer, 0, buffer.Length)
+          outputStream.Write(buffer, 0, bytesRead)
+          binarySize += bytesRead
+          StatusFrm.ProgressBar1.Value = binarySize
+          StatusFrm.lbCaption.Text = binarySize
+          Application.DoEvents()
+        Loop While bytesRead > 0
 
-      outputStream.Flush()
-      stream.Close()
-      outputStream.Close()
-      StatusFrm.Close()
+        outputStream.Flush()
+      Finally
+        stream.Close()
+        outputStream.Close()
+        StatusFrm.Close()
+      End Try
       Dim Parameters As String = ""
       Dim aname As String = ""
       Dim shortPath As New StringBuilder(255)

@@ -22,7 +22,7 @@ Partial Public Class setting_frm
         Else
             ' The indicator is padded with spaces and cut to exactly two characters, e.g. tag
             ' "590", indicator "1", subcode "a", data "x" gives "5901  L $$ax".
-            setting_doc.Append("Setting_HYB=" & My.Settings.Setting_HYB_tag & (My.Settings.Setting_HYB_point.Trim & "  ").Substring(0, 2) & " L $$" & My.Settings.Setting_HYB_subcode & My.Settings.Setting_HYB_data & vbCrLf)
+            setting_doc.Append("Setting_HYB=" & My.Settings.Setting_HYB_tag & (My.Settings.Setting_HYB_point & "  ").Substring(0, 2) & " L $$" & My.Settings.Setting_HYB_subcode & My.Settings.Setting_HYB_data & vbCrLf)
         End If
         ' Only the first character of the mode is written, and an empty setting_rda_mode throws
         ' ArgumentOutOfRangeException here.
@@ -158,7 +158,7 @@ Partial Public Class setting_frm
                         My.Settings.Setting_use_HYB = "yes"
                         My.Settings.Setting_HYB_tag = Me.txt_tag_HYB.Text
                         ' Always exactly two characters, e.g. "1" gives "1 " and "123" gives "12".
-                        My.Settings.Setting_HYB_point = (Me.txt_point_HYB.Text.Trim & "  ").Substring(0, 2)
+                        My.Settings.Setting_HYB_point = (Me.txt_point_HYB.Text & "  ").Substring(0, 2)
                         My.Settings.Setting_HYB_subcode = Me.txt_subcode_HYB.Text
                         My.Settings.Setting_HYB_data = Me.txt_data_HYB.Text
 

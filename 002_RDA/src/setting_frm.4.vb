@@ -4,9 +4,10 @@ Partial Public Class setting_frm
 
 #Region "the setting for each control"
     ''' <summary>
-    ''' Reads or writes one option control by its Name. A non-empty mode reads: a TableLayoutPanel
-    ''' checkbox returns "name#yes" or "name#", and a combobox returns "name#new", "name#replace" or
-    ''' "name#keep". An empty mode writes value into the control instead.
+    ''' Reads or writes one option control by its Name. A non-empty mode reads: a checkbox returns
+    ''' "name#yes" or "name#", a TableLayoutPanel combobox returns "name#new", "name#replace" or
+    ''' "name#keep", and a combobox or text box directly on a tab page its item or text. An empty
+    ''' mode writes value into the control instead.
     ''' </summary>
     Private Function set_detail(ByVal want As String, ByVal value As String, ByVal mode As String) As String
         Dim reStr As String = ""
@@ -18,18 +19,24 @@ Partial Public Class setting_frm
                 '先找combobox
                 If mainCTL.GetType().Name = "ComboBox" Then
                     matchStr = DirectCast(mainCTL, ComboBox).Name
+                    If want = matchStr AndAlso mode.Trim() = "" Then DirectCast(mainCTL, ComboBox).SelectedItem = value
                     reStr = IIf(want = matchStr, DirectCast(mainCTL, ComboBox).SelectedItem, reStr)
                 End If
                 '再找TextBox
                 If mainCTL.GetType().Name = "TextBox" Then
                     matchStr = DirectCast(mainCTL, TextBox).Name
+                    If want = matchStr AndAlso mode.Trim() = "" Then DirectCast(mainCTL, TextBox).Text = value
                     reStr = IIf(want = matchStr, DirectCast(mainCTL, TextBox).Text, reStr)
                 End If
                 '最後找CheckBox
                 If mainCTL.GetType().Name = "CheckBox" Then
                     matchStr = DirectCast(mainCTL, CheckBox).Name
                     If want = matchStr Then
-                        DirectCast(mainCTL, CheckBox).Checked = True
+                        If mode.Trim() <> "" Then
+                            reStr = IIf(DirectCast(mainCTL, CheckBox).Checked, want & "#yes", want & "#")
+                        ElseIf value.Trim <> "" Then
+                            DirectCast(mainCTL, CheckBox).Checked = True
+                        End If
                     End If
                 End If
                 '沒有直接的 checkBox時 處理TABLE中的checkbox
