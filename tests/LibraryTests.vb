@@ -40,6 +40,9 @@ Public Class LibraryTests
         Dim written As String = Iso(fixed.Split({vbCrLf}, StringSplitOptions.None))
         Assert.Equal("=LDR  " & written.Substring(0, 24) & vbCrLf & "=008  200101s2020\\\\ch{dollar}" & vbCrLf & "=245  10$aTitle" & vbCrLf, fixed)
         Assert.Equal("nam  22", written.Substring(5, 7))
+        ' Two such records sharing their first line get one leader each.
+        fixed = New fix_ldr().fix_marc({"=008  same", "=245  10$aA", "", "=008  same", "=245  10$aBB"}, Bytes, 46)
+        Assert.Equal(2, fixed.Split({"=LDR  "}, StringSplitOptions.None).Length - 1)
     End Sub
 
     <Fact>
@@ -57,6 +60,9 @@ Public Class LibraryTests
         Dim marc_data As String = ""
         Assert.Equal(1, fix.add_utility({Leader, "=001  A1", "=300  \\$a1 v.", ""}, marc_data, "245", "10$aT", "BEFORE", True))
         Assert.Contains("=001  A1" & vbCrLf & "=245  10$aT" & vbCrLf & "=300  \\$a1 v.", marc_data)
+        ' A record without leader is kept as it is.
+        Assert.Equal(0, fix.add_utility({"=001  A1", "=300  \\$a1 v."}, marc_data, "500", "\\$aN", "BEHIND", True))
+        Assert.Equal("=001  A1" & vbCrLf & "=300  \\$a1 v." & vbCrLf, marc_data)
         Assert.Equal("OK", fix.check_marc("=200  1\$aT" & vbCrLf & "=210  \\$aP"))
     End Sub
 
@@ -117,14 +123,21 @@ Public Class LibraryTests
     <Fact>
     Public Sub Edition_tags_are_swapped()
         Dim marc_data As String = ""
-        Assert.Equal(1, New marc3_2_marc4().d({"=410  \\$aSeries", "=510  1\$aOther"}, marc_data, "MARC三版", "510;410=11;00"))
+        Dim swap As New marc3_2_marc4()
+        Assert.Equal(1, swap.d({"=410  \\$aSeries", "=510  1\$aOther"}, marc_data, "MARC三版", "510;410=11;00"))
         Assert.Equal("=410  \\$aSeries" & vbCrLf & "=410  00$aOther" & vbCrLf, marc_data)
+        ' A later call maps by its own parameters.
+        Assert.Equal(1, swap.d({"=510  1\$aOther"}, marc_data, "MARC三版", "510;440=11;22"))
+        Assert.Equal("=440  22$aOther" & vbCrLf, marc_data)
     End Sub
 
     <Fact>
     Public Sub Records_lacking_a_required_field_are_counted()
         Dim text As String = Leader & vbLf & "=245  10$aT" & vbLf & Leader & vbLf & "=245  10$bS" & vbLf & Leader & vbLf & "=300  \\$a1 v." & vbLf
-        Assert.Equal("2", New necessary().f(text, "245;a"))
+        Dim required As New necessary()
+        Assert.Equal("2", required.f(text, "245;a"))
+        ' A later call counts by its own rules.
+        Assert.Equal("2", required.f(text, "300"))
     End Sub
 
     Private Shared Function Checked(ByVal text As String) As DataTable
@@ -156,13 +169,27 @@ Public Class LibraryTests
         Dim text As String = Leader & vbLf & "=245  10$aTitle" & vbLf & "=852  \\$h111$iA" & vbLf & "=852  \\$h222$iB" & vbLf
         Assert.Equal("題名" & vbTab & "索書號" & vbCrLf & "Title" & vbTab & "111" & vbTab & vbCrLf & "Title" & vbTab & "222" & vbTab & vbCrLf,
                      New book().marc2book2(text, "245;a;題名;F" & vbCrLf & "852;h;索書號;R"))
+        ' Held lines of two tags, each read under its own; a blank settings line adds no column.
+        text = Leader & vbLf & "=245  10$aTitle" & vbLf & "=852  \\$h111" & vbLf & "=650  \0$aTopic" & vbLf
+        Dim settings As String = "245;a;題名;F" & vbCrLf & vbCrLf & "852;h;索書號;R" & vbCrLf & "650;a;主題;R"
+        Dim rows As String = "Title" & vbTab & "111" & vbTab & vbTab & vbCrLf & "Title" & vbTab & vbTab & "Topic" & vbTab & vbCrLf
+        Dim list As New book()
+        Assert.Equal("題名" & vbTab & "索書號" & vbTab & "主題" & vbCrLf & rows, list.marc2book2(text, settings))
+        ' Again on the same instance, by the older list.
+        Assert.Equal("題名" & vbTab & "索書號" & vbTab & "主題" & vbCrLf & rows, list.marc2book(text, settings))
     End Sub
 
     <Fact>
     Public Sub Labels_come_from_every_settings_line()
         Dim text As String = Leader & vbLf & "=245  10$aTitle" & vbLf & "=852  \\$h111$iA" & vbLf
-        Dim sheet As String = New label().marc2label(text, "245;a;#" & vbCrLf & "852;h;#", 3, "N", "False")
+        Dim labels As New label()
+        Dim sheet As String = labels.marc2label(text, "245;a;#" & vbCrLf & "852;h;#", 3, "N", "False")
         Assert.Contains("111", sheet)
+        Assert.Contains("Title", sheet)
+        ' Again on the same instance, with a value ending in a dot broken at dots.
+        Assert.Contains("Title.", labels.marc2label(text.Replace("$aTitle", "$aTitle."), "245;a;#", 3, "N", "True"))
+        ' The eight-line labels, one a row.
+        Assert.Contains("Title", New label().marc2label_nctu(text, "245;a", 1, "N", "False"))
     End Sub
 
     <Fact>

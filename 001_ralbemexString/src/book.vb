@@ -2,8 +2,8 @@ Imports System
 Imports System.Text
 
 ''' <summary>
-''' Instance state is filled by get_para_hashtable and never cleared, so use one instance per
-''' configuration: a second call with the same fields throws on the duplicate Dictionary.Add.
+''' Instance state is filled by get_para_hashtable, which clears it first, so each call lists
+''' by its own configuration.
 ''' </summary>
 Public Class book
 
@@ -139,6 +139,8 @@ Public Class book
                 For n As Integer = 0 To null_list.Count - 1
                     '用新的Array来承载新的值，递归遍历str_array
                     str_array = tag_str_array.ToArray
+                    ' Each held line is read under its own tag.
+                    flag_tag = null_list(n).Substring(1, 3)
                     Dim doub_array() As String = null_list(n).Split("$"c)
                     Dim data_line_double As String = ""
                     For Each val As String In doub_array
@@ -214,8 +216,8 @@ Public Class book
         '通过对marc的拆分得到marc_rec数组，根据rec数组得到相应所有的TAG
         record_array = marc_str.Split(delim1, StringSplitOptions.RemoveEmptyEntries)
 
-        ' Rows come only from held R lines: a record without one adds nothing, and no CR is
-        ' removed from lines before parsing.
+        ' Rows come only from held R lines: a record without one adds nothing. The CR of a CRLF
+        ' is dropped from each line before parsing.
         For Each rec_line As String In record_array '对每笔工作单的循环
             Dim tag_array As String()
             Dim tag As String
@@ -238,7 +240,7 @@ Public Class book
             tag_array = rec_line.Split(vbLf)
 
             For Each tag_line As String In tag_array '单行循环
-
+                tag_line = tag_line.Replace(vbCr, "")
                 If tag_line.Length > 8 Then
                     tag_id = tag_line.Substring(1, 3)
                     tag_value = tag_line.Substring(8)
@@ -279,6 +281,7 @@ Public Class book
             For i As Integer = 0 To null_list.Count - 1
                 '用新的Array来承载新的值，递归遍历str_array
                 str_array = tag_str_array.ToArray
+                flag_tag = null_list(i).Substring(1, 3)
                 Dim doub_array() As String = null_list(i).Split("$"c)
                 Dim data_line_double As String = ""
                 For Each val As String In doub_array
@@ -336,6 +339,11 @@ Public Class book
         Dim str2 As String = "'"
         Dim str3 As String = ""
         null_array = ""
+        tag_hashTable.Clear()
+        seq_hashTable.Clear()
+        title_hashTable.Clear()
+        repair_hashTable.Clear()
+        title_array.Clear()
         ' Each line is tag;subfield;title;mode, e.g. 245;a;Title;F gives key "245a" at column i.
         For Each itm As String In para_item
 
@@ -351,8 +359,8 @@ Public Class book
                     tag_hashTable.Add(str2, str2)
                     title_array.Add(str2)
                     null_array += ","
-                    ' i counts every config line, including ones without a second item, while
-                    ' null_array grows only on lines that have one.
+                    ' i counts only the config lines that have a second item, as null_array does,
+                    ' so a blank line leaves no column.
                     seq_hashTable.Add(str2, i)
                 ElseIf j = 2 Then
                     ' Title is filed under str2, so it needs the second item of the same line to
@@ -375,7 +383,7 @@ Public Class book
                 End If
 
             Next
-            i += 1
+            If para_list.Length > 1 Then i += 1
         Next
 
         Return tag_hashTable

@@ -31,6 +31,8 @@ Public Class fix_ldr
         Dim adr_index As Long = 0
         Dim c_num As Integer = 0
         Dim cut_rec_no As Integer = 0
+        ' Where the current record begins in record.
+        Dim rec_start As Integer = 0
 
         Dim LDR_new As Integer = 0
         Dim LDR As Integer = 0
@@ -107,12 +109,12 @@ Public Class fix_ldr
                 ' ldr_exist is True when the record did not start with an LDR line. The new LDR
                 ' line is then put above the record's first line rather than replacing it.
                 If ldr_exist = True Then
-                    ' Replace rewrites every occurrence of that line text in the output built so
-                    ' far, not only the one in this record.
-                    record = record.Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code _
+                    ' Replace looks only at this record, from rec_start, so an earlier record with
+                    ' the same line text is left as it is.
+                    record = record.Substring(0, rec_start) & record.Substring(rec_start).Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code _
                     ).Replace("\", " ") & vbCrLf & str_chk_ldr & vbCrLf)
                 Else
-                    record = record.Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code _
+                    record = record.Substring(0, rec_start) & record.Substring(rec_start).Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code _
                     ).Replace("\", " ") & vbCrLf)
                 End If
 
@@ -164,6 +166,7 @@ Public Class fix_ldr
                             End If
                         End If
                         cut_rec_no = R_N
+                        rec_start = record.Length - N_str.Length - vbCrLf.Length
                         cmarc_chk = True
                     Else
                         If S_rdc.Length > 6 Then
@@ -204,9 +207,9 @@ Public Class fix_ldr
             Loop
 
             If ldr_exist = True Then
-                record = record.Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code).Replace("\", " ") & vbCrLf & str_chk_ldr & vbCrLf)
+                record = record.Substring(0, rec_start) & record.Substring(rec_start).Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code).Replace("\", " ") & vbCrLf & str_chk_ldr & vbCrLf)
             Else
-                record = record.Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code).Replace("\", " ") & vbCrLf)
+                record = record.Substring(0, rec_start) & record.Substring(rec_start).Replace(str_chk_ldr & vbCrLf, "=LDR  " & (Format(LDR, "00000") & chk_code).Replace("\", " ") & vbCrLf)
             End If
         End If
 
@@ -388,7 +391,9 @@ Public Class fix_ldr
 
                             c = c + 1
                         Else
-                            c = c - 1
+                            ' A record without LDR is written as it was, its insertion uncounted.
+                            data_new = data_new + a_str
+                            c = IIf(filter_large = True, c - 1, c)
                         End If
                     Else
                         If rg_ldr.IsMatch(a_str) = True Then
@@ -401,7 +406,8 @@ Public Class fix_ldr
                             data_new = data_new + IIf(data_new.Trim() = "", "=LDR  " + context + vbCrLf + a_str, vbCrLf + "=LDR  " & context & a_str)
                             c = c + 1
                         Else
-                            c = c - 1
+                            data_new = data_new + a_str
+                            c = IIf(filter_large = True, c - 1, c)
                         End If
                     End If
 
@@ -488,7 +494,8 @@ Public Class fix_ldr
                         data_new = data_new + IIf(data_new.Trim() = "", "=LDR  " & context & vbCrLf + a_str, vbCrLf + "=LDR  " & context & a_str)
                         c = c + 1
                     Else
-                        c = c - 1
+                        data_new = data_new + a_str
+                        c = IIf(filter_large = True, c - 1, c)
                     End If
                 End If
             Else
@@ -502,7 +509,8 @@ Public Class fix_ldr
                     data_new = data_new + IIf(data_new.Trim() = "", "=LDR  " & context & vbCrLf + a_str, vbCrLf + "=LDR  " & context & a_str)
                     c = c + 1
                 Else
-                    c = c - 1
+                    data_new = data_new + a_str
+                    c = IIf(filter_large = True, c - 1, c)
                 End If
             End If
 
@@ -592,8 +600,9 @@ Public Class fix_ldr
         Next
         If c > 0 Then
             ' del_str holds one comma per kept line. Splitting it after removing the first comma
-            ' yields an array of exactly l_c slots. Example: ",,," gives 3.
-            Dim a_str As String = del_str.Substring(1)
+            ' yields an array of exactly l_c slots. Example: ",,," gives 3. With every line deleted
+            ' del_str is empty, and one empty line is left.
+            Dim a_str As String = del_str.Substring(Math.Min(1, del_str.Length))
             a_fld = a_str.Split(",")
             Dim dele As Integer
             For dele = 0 To l_c - 1

@@ -2,8 +2,8 @@ Imports System.Text
 
 ''' <summary>
 ''' Builds HTML label sheets from mnemonic text records. The four dictionaries and null_array
-''' are filled by get_para_hashtable and never cleared, so they accumulate across calls on one
-''' instance.
+''' are filled by get_para_hashtable, which clears them first, so each call uses its own field
+''' list.
 ''' </summary>
 Public Class label
     Private tag_hashTable As New Dictionary(Of String, String)
@@ -67,8 +67,8 @@ Public Class label
                     idata = sa.Substring(8)
                     If repair_hashTable.ContainsKey(tag) Then
                         pt.Add(sa)
-                        ' Subfield keys below are built from rec_tag, the tag of the last kept
-                        ' line in the record, not from each line's own tag.
+                        ' rec_tag is set again below from each kept line, so that its subfield
+                        ' keys are built from its own tag.
                         rec_tag = tag
                     End If
                 End If
@@ -82,6 +82,7 @@ Public Class label
                 ' next.
                 appendary = appendart.ToArray
                 total_rec = appendary.Length
+                rec_tag = pt(ay).Substring(1, 3)
                 ' The first piece is the "=TTT  II" prefix. Its first character "=" forms a
                 ' key that matches only if it is configured.
                 holdervar = pt(ay).Split("$"c)
@@ -153,7 +154,7 @@ Public Class label
                                     ' Breaks a value at dots, but keeps a dot followed by a
                                     ' digit inside the line: "813.4.C45" gives "813.4" then
                                     ' ".C45". An empty piece, from two dots in a row or a
-                                    ' trailing dot, makes Substring(0, 1) throw.
+                                    ' trailing dot, keeps its dot in the line too.
                                     Dim data_tag As String() = br.Split(".")
                                     holder = ""
                                     Dim titleread As Boolean = False
@@ -161,7 +162,7 @@ Public Class label
                                         If i = 0 Then
                                             holder = data_tag(i)
                                         Else
-                                            If IsNumeric(data_tag(i).Substring(0, 1)) Then
+                                            If data_tag(i) = "" OrElse IsNumeric(data_tag(i).Substring(0, 1)) Then
                                                 holder = holder & "." & data_tag(i)
                                             Else
 
@@ -233,23 +234,22 @@ Public Class label
                         datafield = datafield + "</TABLE></TD>" & vbCrLf
                     End If
                     ' rowno counts cells in the open row. Cell 0 opens a <TR>, and cell max -
-                    ' 1 closes it and resets the count. With max = 1 the closing branch is
-                    ' never reached, since cell 0 always takes the opening branch.
+                    ' 1 closes it and resets the count; with max = 1 one cell does both.
                     If rowno = 0 Then
                         datafield = "<TR>" + datafield & vbCrLf
-                    Else
-                        If (rowno + 1) = max Then
-                            rowno = -1
-                            datafield = datafield & "</TR>" & vbCrLf
-                        End If
+                    End If
+                    If (rowno + 1) = max Then
+                        rowno = -1
+                        datafield = datafield & "</TR>" & vbCrLf
                     End If
                     rowno = rowno + 1
                     sb.Append(datafield)
                 End If
             Next
         Next
-        If Not (rowno + 1) = max Then
-            sb.Append("</TABLE></TR>" & vbCrLf)
+        ' Closes a last row that is not full.
+        If Not rowno = 0 Then
+            sb.Append("</TR>" & vbCrLf)
         End If
         sb.Append("</table>")
         Return sb.ToString
@@ -308,6 +308,7 @@ Public Class label
                 rowend = True
                 appendary = appendart.ToArray
                 total_rec = appendary.Length
+                rec_tag = pt(ay).Substring(1, 3)
                 holdervar = pt(ay).Split("$"c)
                 subfields = holdervar
                 holdervar = null_array.Substring(0, null_array.Length - 1).Split(",")
@@ -348,7 +349,7 @@ Public Class label
                         For Each br As String In brr
                             If tag_hashTable.ContainsKey(iisbd) Then
                                 If line_enter = "False" Then
-                                    For i As Integer = 1 To max - 1
+                                    For i As Integer = 1 To total_rec - 1
                                         If appendary(i) = "" Then
                                             appendary(i) = br
                                             Exit For
@@ -363,14 +364,14 @@ Public Class label
                                         If i = 0 Then
                                             holder = data_tag(i)
                                         Else
-                                            If IsNumeric(data_tag(i).Substring(0, 1)) Then
+                                            If data_tag(i) = "" OrElse IsNumeric(data_tag(i).Substring(0, 1)) Then
                                                 holder = holder & "." & data_tag(i)
                                             Else
 
                                                 ' Same dot-breaking as marc2label, except that every
                                                 ' piece, the last included, takes the first empty
-                                                ' line from 0 to max - 1.
-                                                For ayno As Integer = 0 To max - 1
+                                                ' line from 0 to total_rec - 1.
+                                                For ayno As Integer = 0 To total_rec - 1
                                                     If appendary(ayno) = "" Then
                                                         appendary(ayno) = holder
                                                         Exit For
@@ -381,7 +382,7 @@ Public Class label
                                         End If
                                     Next
                                     If Not holder.Trim = "" Then
-                                        For ayno As Integer = 0 To max - 1
+                                        For ayno As Integer = 0 To total_rec - 1
                                             If appendary(ayno) = "" Then
                                                 appendary(ayno) = holder
                                                 Exit For
@@ -431,11 +432,10 @@ Public Class label
                     ' after the last cell.
                     If rowno = 0 Then
                         datafield = "<TR>" + datafield & vbCrLf
-                    Else
-                        If (rowno + 1) = max Then
-                            rowno = -1
-                            datafield = datafield & "</TR>" & vbCrLf
-                        End If
+                    End If
+                    If (rowno + 1) = max Then
+                        rowno = -1
+                        datafield = datafield & "</TR>" & vbCrLf
                     End If
                     rowno = rowno + 1
                     sb.Append(datafield)
@@ -449,8 +449,7 @@ Public Class label
     ''' <summary>
     ''' Parses the field list. Lines are separated by CR or the "!!#=#!!" marker, each
     ''' "tag;code[;value]". The tag is recorded as wanted, tag+code gets its line's position,
-    ''' and value is subfield text to suppress. Add throws on a tag+code pair already loaded, in
-    ''' this call or an earlier one on the same instance.
+    ''' and value is subfield text to suppress. Add throws on a tag+code pair listed twice.
     ''' </summary>
     Public Function get_para_hashtable(ByVal para As String, ByRef first_line_null As String) As Dictionary(Of String, String)
         Dim tmpary() As String
@@ -468,6 +467,10 @@ Public Class label
         permaid = "'"
         bublic = ""
         null_array = ""
+        tag_hashTable.Clear()
+        seq_hashTable.Clear()
+        repair_hashTable.Clear()
+        no_show_hashTable.Clear()
         For Each sa As String In tmpary
             If Not sa.Trim = "" Then
                 tmp = sa.Split(";")

@@ -9,8 +9,7 @@ Public Class marc3_2_marc4
 
     ''' <summary>
     ''' Returns how many fields had their tag swapped; the rewritten text comes back through
-    ''' marc_data with CRLF line ends. Both tables are instance fields and keep entries from earlier
-    ''' calls.
+    ''' marc_data with CRLF line ends. Both tables are loaded again from para on every call.
     ''' </summary>
     Public Function d(ByVal marc_str As String(), ByRef marc_data As String, ByVal version As String, ByVal para As String) As Integer
         Dim line As String
@@ -84,6 +83,8 @@ Public Class marc3_2_marc4
         Dim tag_exchange_array As String()
         Dim tag_array As String()
         Dim exchange_array As String()
+        tag_hashTable.Clear()
+        point_hashTable.Clear()
 
         For Each cccii_tag_str In marc_para_lines
             If cccii_tag_str.Trim <> "" Then

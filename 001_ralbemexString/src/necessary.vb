@@ -117,9 +117,12 @@ Public Class necessary
         ' tags joined by "|" share one slot, and each character of codes is a required subfield
         ' code. For example, "245;ab" needs $a and $b in a 245 field.
         para = para.Replace("!!#=#!!", vbCrLf)
-        ' Only null_array is reset here. The dictionaries keep entries from earlier calls, and
-        ' existing keys are never overwritten.
+        ' null_array and the dictionaries are reset here, so each call applies its own rules.
+        ' Within one call, existing keys are never overwritten.
         null_array = ""
+        tag_hashTable.Clear()
+        subcode_hashTable.Clear()
+        seq_hashTable.Clear()
         Dim marc_para_lines As String() = para.Split(New Char() {vbCr})
 
         Dim subcode_rows As String()
