@@ -90,11 +90,10 @@ Public Class book
                     tag_id = tag_line.Substring(1, 3)
                     tag_value = tag_line.Substring(8)
                     ' A tag registered with R is held whole in null_list instead of being parsed
-                    ' here; flag_tag keeps the id of the last such line.
+                    ' here; it is parsed below under its own tag.
                     If repair_hashTable.ContainsKey(tag_id) Then
                         If repair_hashTable(tag_id) = True Then
                             null_list.Add(tag_line)
-                            flag_tag = tag_id
                         End If
                     Else
                         ' Blank pieces are skipped; otherwise the first char is the subfield code,
@@ -247,7 +246,6 @@ Public Class book
                     If repair_hashTable.ContainsKey(tag_id) Then
                         If repair_hashTable(tag_id) = True Then
                             null_list.Add(tag_line)
-                            flag_tag = tag_id
                         End If
                     Else
                         Dim tag_array1() As String = tag_value.Split("$")

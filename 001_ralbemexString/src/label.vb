@@ -67,9 +67,6 @@ Public Class label
                     idata = sa.Substring(8)
                     If repair_hashTable.ContainsKey(tag) Then
                         pt.Add(sa)
-                        ' rec_tag is set again below from each kept line, so that its subfield
-                        ' keys are built from its own tag.
-                        rec_tag = tag
                     End If
                 End If
             Next
@@ -82,6 +79,7 @@ Public Class label
                 ' next.
                 appendary = appendart.ToArray
                 total_rec = appendary.Length
+                ' Subfield keys are built from this line's own tag.
                 rec_tag = pt(ay).Substring(1, 3)
                 ' The first piece is the "=TTT  II" prefix. Its first character "=" forms a
                 ' key that matches only if it is configured.
@@ -300,7 +298,6 @@ Public Class label
                     idata = sa.Substring(8)
                     If repair_hashTable.ContainsKey(tag) Then
                         pt.Add(sa)
-                        rec_tag = tag
                     End If
                 End If
             Next
