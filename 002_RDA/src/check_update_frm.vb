@@ -1,7 +1,7 @@
 Public Class check_update_frm
     Dim status_frm As status_frm
 
-    Private Sub wait_frm_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub check_update_frm_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Character 27 is Escape.
         If e.KeyChar = Chr(27) Then
             Me.Close()
@@ -10,7 +10,7 @@ Public Class check_update_frm
 
     End Sub
 
-    Private Sub wait_frm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub check_update_frm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Hide()
 
     End Sub
@@ -45,7 +45,7 @@ Public Class check_update_frm
     ''' <summary>
     ''' Under ShowDialog, btn_update's OK DialogResult closes the dialog after DoUpdate returns.
     ''' </summary>
-    Private Sub btn_not_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_update.Click
+    Private Sub btn_update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_update.Click
         main_frm.DoUpdate()
 
     End Sub

@@ -22,7 +22,7 @@ Public Class exe_frm
     Private Shared sortOutput As System.Text.StringBuilder = Nothing
     Private Shared numOutputLines As Integer = 0
 
-    Private Sub folder_frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub exe_frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The form stays short until a run starts; it is enlarged to show the log when processing
         ' begins.
         Me.MinimumSize = New System.Drawing.Size(550, 140)
@@ -71,7 +71,7 @@ Public Class exe_frm
                             If main_frm.fold_frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                 Me.Activate()
                                 ' Reloading applies the file the user just chose in fold_frm.
-                                folder_frm_Load(sender, e)
+                                exe_frm_Load(sender, e)
                             Else
                                 Me.Close()
                                 Exit Sub
@@ -266,7 +266,7 @@ Public Class exe_frm
         main_frm.exe_enable()
         Me.Hide()
     End Sub
-    Private Sub folder_frm_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub exe_frm_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         main_frm.exe_enable()
         main_frm.fold_frm = Nothing
     End Sub

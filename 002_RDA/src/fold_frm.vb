@@ -1,5 +1,5 @@
 Public Class fold_frm
-    Private Sub folder_frm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub fold_frm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         rdn_folder.Text = My.Settings.rdn_folder
         rdn_file.Text = My.Settings.rdn_file
         Me.Text = My.Settings.fold_frm
@@ -58,7 +58,7 @@ Public Class fold_frm
         Me.Hide()
     End Sub
 
-    Private Sub folder_frm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub fold_frm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         main_frm.fold_frm = Nothing
     End Sub
 

@@ -231,7 +231,7 @@ Partial Public Class setting_frm
 
     End Sub
 
-    Private Sub TextBox3_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_callno_h.TextChanged
+    Private Sub txt_callno_h_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_callno_h.TextChanged
 
     End Sub
 
@@ -271,10 +271,10 @@ Partial Public Class setting_frm
                 Me.txt_callno_i.Text = My.Settings.Setting_callno_i_subcode
 
                 first = True
-                cbo_version_SelectedIndexChanged(sender, e)
+                cbo_output_code_SelectedIndexChanged(sender, e)
                 cbo_input_code_SelectedIndexChanged(sender, e)
                 cbo_rda_mode_SelectedIndexChanged(sender, e)
-                cob_marc_count_SelectedIndexChanged(sender, e)
+                cbo_process_count_SelectedIndexChanged(sender, e)
 
                 ' When mixed records are off, the four text boxes keep whatever text they held
                 ' before.
@@ -336,7 +336,7 @@ Partial Public Class setting_frm
 
     End Sub
 
-    Private Sub cbo_version_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cbo_output_code.SelectedIndexChanged
+    Private Sub cbo_output_code_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cbo_output_code.SelectedIndexChanged
 
     End Sub
 
@@ -348,7 +348,7 @@ Partial Public Class setting_frm
 
     End Sub
 
-    Private Sub cob_marc_count_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cbo_process_count.SelectedIndexChanged
+    Private Sub cbo_process_count_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cbo_process_count.SelectedIndexChanged
     End Sub
 
     ''' <summary>
