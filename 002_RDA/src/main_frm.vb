@@ -643,26 +643,26 @@ Public Partial Class main_frm
 
   'Function: DetermineIfFolderExists() (boolean)
   '*** 判斷資料夾是否存在
-  Public Function DetermineIfFolderExists(ByVal strCartellaProdotto)
+  Public Function DetermineIfFolderExists(ByVal folder_path)
     'Create object ScriptingFileSystemObject
     Dim MyFileSystemObject = CreateObject("Scripting.FileSystemObject")
-    DetermineIfFolderExists = MyFileSystemObject.FolderExists(strCartellaProdotto)
+    DetermineIfFolderExists = MyFileSystemObject.FolderExists(folder_path)
   End Function
 
   'Function: DetermineIfFileExists() (boolean)
   '*** 檢查檔案是否存在
-  Public Function DetermineIfFileExists(ByVal strFileTexture)
+  Public Function DetermineIfFileExists(ByVal file_path)
     'Create object ScriptingFileSystemObject
     Dim MyFileSystemObject = CreateObject("Scripting.FileSystemObject")
-    DetermineIfFileExists = MyFileSystemObject.FileExists(strFileTexture)
+    DetermineIfFileExists = MyFileSystemObject.FileExists(file_path)
   End Function
-  Public Function DetermineIfFolderList(ByVal strCartellaProdotto) As ArrayList
+  Public Function DetermineIfFolderList(ByVal folder_path) As ArrayList
     Dim resultList As New ArrayList
-    Dim dritti As String
-    For Each dritti In System.IO.Directory.GetFiles(strCartellaProdotto)
-      Console.WriteLine(dritti)
+    Dim found_file As String
+    For Each found_file In System.IO.Directory.GetFiles(folder_path)
+      Console.WriteLine(found_file)
 
-      resultList.Add(dritti)
+      resultList.Add(found_file)
     Next
     Return resultList
   End Function
@@ -761,8 +761,8 @@ Public Partial Class main_frm
   Public Sub exe_single_enable()
     get_TSM_file()
     Dim temp As String = ""
-    For Each XZ As System.Windows.Forms.ToolStripMenuItem In Me.MenuStrip1.Items
-      For Each TS As Object In XZ.DropDownItems
+    For Each menu As System.Windows.Forms.ToolStripMenuItem In Me.MenuStrip1.Items
+      For Each TS As Object In menu.DropDownItems
         temp = TS.GetType.Name
         If TS.GetType.Name = "ToolStripMenuItem" Then
           temp = DirectCast(TS, System.Windows.Forms.ToolStripMenuItem).Name
@@ -856,8 +856,8 @@ Public Partial Class main_frm
         If file_name.EndsWith("_marc") Or file_name.EndsWith("_marc.rda.all") Or file_name.EndsWith("_marc.rda") Or file_name.Contains("_marc.rda") And file_name.EndsWith(".iso") Then
         Else
           If DetermineIfFileExists(My.Settings.app_path & My.Settings.rpt_path & file_name & file_tail) = True Then
-            Dim aaa() = {file_name, My.Settings.app_path & My.Settings.rpt_path & file_name & file_tail}
-            file_result.Add(aaa)
+            Dim row() = {file_name, My.Settings.app_path & My.Settings.rpt_path & file_name & file_tail}
+            file_result.Add(row)
           End If
         End If
       End If

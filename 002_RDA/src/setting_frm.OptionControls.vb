@@ -125,7 +125,7 @@ Partial Public Class setting_frm
         ' contain a "#".
         Dim str_temp() As String = myStr.Split(New Char() {";"})
         Dim str_temp2() As String
-        Dim xxx As String = ""
+        Dim key_text As String = ""
         Dim reg_str As New System.Text.RegularExpressions.Regex("_", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         Dim reg_str2 As New System.Text.RegularExpressions.Regex("-", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         For k As Integer = 0 To str_temp.Length - 1
@@ -141,19 +141,19 @@ Partial Public Class setting_frm
                     '增加value的 combobox item
                     cbo_FIX_PARA_VALUE.Items.Add(str_temp2(1))
                     'key的值要有特殊處理
-                    xxx = ""
+                    key_text = ""
                     ' Example: "006_00_a_007_00_c" shows as "欄位 006 位址 00 為 a 且 欄位 007 位址 00 為 c".
                     ' Only the first four remaining underscores are replaced, alternating " 位址 "
                     ' and " 為 ".
-                    xxx = "欄位 " & str_temp2(1)
-                    xxx = xxx.Replace("_007", " 且 欄位 007")
-                    xxx = xxx.Replace("_008", " 且 欄位 008")
-                    xxx = reg_str.Replace(xxx, " 位址 ", 1)
-                    xxx = reg_str.Replace(xxx, " 為 ", 1)
-                    xxx = reg_str.Replace(xxx, " 位址 ", 1)
-                    xxx = reg_str.Replace(xxx, " 為 ", 1)
+                    key_text = "欄位 " & str_temp2(1)
+                    key_text = key_text.Replace("_007", " 且 欄位 007")
+                    key_text = key_text.Replace("_008", " 且 欄位 008")
+                    key_text = reg_str.Replace(key_text, " 位址 ", 1)
+                    key_text = reg_str.Replace(key_text, " 為 ", 1)
+                    key_text = reg_str.Replace(key_text, " 位址 ", 1)
+                    key_text = reg_str.Replace(key_text, " 為 ", 1)
                     '增加key項目
-                    cbo_FIX_PARA_KEY.Items.Add(xxx)
+                    cbo_FIX_PARA_KEY.Items.Add(key_text)
                 End If
             End If
         Next

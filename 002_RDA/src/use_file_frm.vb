@@ -1,6 +1,6 @@
 Public Class use_file_frm
     Public dt As DataTable
-    Dim eee As Integer = -1
+    Dim header_row As Integer = -1
     Dim file_path As String
     Private Sub btn_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_close.Click
         Me.Hide()
@@ -14,7 +14,7 @@ Public Class use_file_frm
     End Sub
 
     Private Sub dgv_file_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_file.RowEnter, dgv_file.CellClick
-        If eee <> e.RowIndex Then
+        If header_row <> e.RowIndex Then
             file_path = dgv_file.Rows(e.RowIndex).Cells("col_file_path").Value.ToString
             btn_view.Enabled = True
         End If
