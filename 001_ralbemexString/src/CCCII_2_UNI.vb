@@ -26,7 +26,7 @@ Public Class CCCII_2_UNI
         Dim temp_line As String = ""
         Dim converted_str As String = ""
         Dim f_1 As Integer
-        Dim f_tmx As Byte()
+        Dim char_bytes As Byte()
         Dim newunicode As String = ""
         Dim newhexcode As String = ""
         Dim ed1 As System.Text.Encoding = System.Text.Encoding.ASCII
@@ -56,9 +56,9 @@ Public Class CCCII_2_UNI
                         ' 21 3A 4B give "213A4B"; one or two leftover chars are dropped uncounted.
                         For f_1 = 0 To marc_str_line_data.Length - 1
 
-                            f_tmx = ed1.GetBytes(marc_str_line_data.Substring(f_1, 1))
-                            For j As Integer = 0 To f_tmx.Length - 1
-                                newunicode += Hex(f_tmx(j))
+                            char_bytes = ed1.GetBytes(marc_str_line_data.Substring(f_1, 1))
+                            For j As Integer = 0 To char_bytes.Length - 1
+                                newunicode += Hex(char_bytes(j))
                             Next
                             If ((f_1 + 1) Mod 3) = 0 Then
                                 If CCCII_hashTable.ContainsKey(newunicode) Then

@@ -161,20 +161,20 @@ Public Class UNI_2_CCCII
         para = para_array1(0).Replace("#", vbCrLf)
 
         Dim marc_para_lines As String() = para.Split(New Char() {vbCr})
-        Dim tmj_tag_array As String()
+        Dim table_pair As String()
         Dim i As Integer = 0
         Dim tmp As String = ""
 
-        For Each tmj_tag_str In marc_para_lines
-            If Not tmj_tag_str.Trim = "" Then
-                tmj_tag_array = tmj_tag_str.Split(New Char() {";"c})
-                If tmj_tag_array.Length > 1 Then
-                    tmj_tag_array(0) = tmj_tag_array(0).Replace(vbCr, "").Replace(vbLf, "")
-                    tmj_tag_array(1) = tmj_tag_array(1).Replace(vbCr, "").Replace(vbLf, "")
-                    tmp = tmj_tag_array(0)
+        For Each table_line In marc_para_lines
+            If Not table_line.Trim = "" Then
+                table_pair = table_line.Split(New Char() {";"c})
+                If table_pair.Length > 1 Then
+                    table_pair(0) = table_pair(0).Replace(vbCr, "").Replace(vbLf, "")
+                    table_pair(1) = table_pair(1).Replace(vbCr, "").Replace(vbLf, "")
+                    tmp = table_pair(0)
                     If CCCII_hashTable.ContainsKey(tmp) Then
                     Else
-                        CCCII_hashTable.Add(tmp, tmj_tag_array(1))
+                        CCCII_hashTable.Add(tmp, table_pair(1))
                     End If
                 End If
             End If

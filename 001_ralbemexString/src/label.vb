@@ -29,7 +29,7 @@ Public Class label
         Dim RN As String() = {"=LDR "}
         Dim rnary() As String
         Dim a_rec As String
-        Dim romano As String = ""
+        Dim subcode As String = ""
         Dim tag001 As String = ""
         Dim first_line_null As String = ""
         Dim rowno As Integer = 0
@@ -44,7 +44,7 @@ Public Class label
             Dim itemarr() As String = a_rec.Split(vbLf)
             Dim tag As String = ""
             Dim idata As String = ""
-            Dim iisbd As String = ""
+            Dim key As String = ""
             Dim tagfield As String = ""
             Dim datafield As String = ""
             Dim rec_tag As String = ""
@@ -52,7 +52,7 @@ Public Class label
             Dim appendart() As String = null_array.Substring(0, null_array.Length - 1).Split(",")
             Dim appendary() As String = appendart
             Dim pt As New ArrayList
-            Dim issp As Integer = 0
+            Dim line_no As Integer = 0
             Dim tagrow As Integer = 0
             Dim rowend As Boolean = True
             Dim holdervar() As String
@@ -90,30 +90,30 @@ Public Class label
                 holdervar = null_array.Substring(0, null_array.Length - 1).Split(",")
                 For Each sa As String In subfields
                     If Not sa.Trim = "" Then
-                        romano = sa.Substring(0, 1)
-                        iisbd = rec_tag & romano
-                        If no_show_hashTable.ContainsKey(iisbd) Then
+                        subcode = sa.Substring(0, 1)
+                        key = rec_tag & subcode
+                        If no_show_hashTable.ContainsKey(key) Then
                             ' A subfield whose trimmed text equals the suppress value from the
                             ' field list is dropped.
-                            If no_show_hashTable(iisbd) = sa.Substring(1).Trim Then
+                            If no_show_hashTable(key) = sa.Substring(1).Trim Then
                             Else
-                                If tag_hashTable.ContainsKey(iisbd) Then
-                                    If Not holdervar(seq_hashTable(iisbd)).Trim = "" Then
+                                If tag_hashTable.ContainsKey(key) Then
+                                    If Not holdervar(seq_hashTable(key)).Trim = "" Then
                                         ' A repeated subfield is appended without its code,
                                         ' e.g. "aFirst" then "aSecond" gives "aFirst$Second".
                                         ' The pieces are split apart again below.
-                                        holdervar(seq_hashTable(iisbd)) = holdervar(seq_hashTable(iisbd)) + "$" + sa.Substring(1)
+                                        holdervar(seq_hashTable(key)) = holdervar(seq_hashTable(key)) + "$" + sa.Substring(1)
                                     Else
-                                        holdervar(seq_hashTable(iisbd)) = sa
+                                        holdervar(seq_hashTable(key)) = sa
                                     End If
                                 End If
                             End If
                         Else
-                            If tag_hashTable.ContainsKey(iisbd) Then
-                                If Not holdervar(seq_hashTable(iisbd)).Trim = "" Then
-                                    holdervar(seq_hashTable(iisbd)) = holdervar(seq_hashTable(iisbd)) + "$" + sa.Substring(1)
+                            If tag_hashTable.ContainsKey(key) Then
+                                If Not holdervar(seq_hashTable(key)).Trim = "" Then
+                                    holdervar(seq_hashTable(key)) = holdervar(seq_hashTable(key)) + "$" + sa.Substring(1)
                                 Else
-                                    holdervar(seq_hashTable(iisbd)) = sa
+                                    holdervar(seq_hashTable(key)) = sa
                                 End If
                             End If
                         End If
@@ -126,19 +126,19 @@ Public Class label
                 tagrow = total_rec - 2
                 For Each sa As String In holdervar
                     If Not sa.Trim = "" Then
-                        romano = sa.Substring(0, 1)
+                        subcode = sa.Substring(0, 1)
                         tagfield = sa.Substring(1)
-                        iisbd = rec_tag & romano
+                        key = rec_tag & subcode
                         Dim brr() As String = tagfield.Split("$")
                         For Each br As String In brr
-                            If tag_hashTable.ContainsKey(iisbd) Then
+                            If tag_hashTable.ContainsKey(key) Then
                                 If line_enter = "False" Then
                                     ' Values do not go to their configured line. Each takes
                                     ' the first empty line from 0 to total_rec - 2, and is
                                     ' dropped if all are full. Only the last position writes
                                     ' to the final line, replacing what is there.
-                                    If seq_hashTable(iisbd) = total_rec - 1 Then
-                                        appendary(seq_hashTable(iisbd)) = br
+                                    If seq_hashTable(key) = total_rec - 1 Then
+                                        appendary(seq_hashTable(key)) = br
                                     Else
                                         For i As Integer = 0 To total_rec - 2
                                             If appendary(i) = "" Then
@@ -178,8 +178,8 @@ Public Class label
                                         ' The final piece follows the same line rule as
                                         ' unbroken values; earlier pieces always take the
                                         ' first empty line.
-                                        If seq_hashTable(iisbd) = total_rec - 1 Then
-                                            appendary(seq_hashTable(iisbd)) = holder
+                                        If seq_hashTable(key) = total_rec - 1 Then
+                                            appendary(seq_hashTable(key)) = holder
                                         Else
                                             For ayno As Integer = 0 To total_rec - 2
                                                 If appendary(ayno) = "" Then
@@ -192,7 +192,7 @@ Public Class label
                                     End If
 
                                 End If
-                                Console.WriteLine("tag = {0};data = {1}=== {2};", iisbd, sa, br)
+                                Console.WriteLine("tag = {0};data = {1}=== {2};", key, sa, br)
                             End If
                         Next
                     End If
@@ -214,19 +214,19 @@ Public Class label
                         End If
                     End If
 
-                    issp = 0
+                    line_no = 0
                     For Each sa As String In appendary
                         ' Blank lines still get a row, so every label has the same number of
                         ' rows.
                         If sa.Trim = "" Then
                             sa = "&nbsp;"
                         End If
-                        If issp = 0 Then
+                        If line_no = 0 Then
                             datafield = "<TD><TABLE><TR><TD>" & vbCrLf & sa & "&nbsp;</TD></TR>"
                         Else
                             datafield = datafield & "<TR><TD>" & sa & "&nbsp;</TD></TR>"
                         End If
-                        issp = issp + 1
+                        line_no = line_no + 1
                     Next
                     If Not datafield = "" Then
                         datafield = datafield + "</TABLE></TD>" & vbCrLf
@@ -262,7 +262,7 @@ Public Class label
         Dim RN As String() = {"=LDR "}
         Dim rnary() As String
         Dim a_rec As String
-        Dim romano As String = ""
+        Dim subcode As String = ""
         Dim tag001 As String = ""
         Dim first_line_null As String = ""
         Dim rowno As Integer = 0
@@ -275,7 +275,7 @@ Public Class label
             Dim itemarr() As String = a_rec.Split(vbLf)
             Dim tag As String = ""
             Dim idata As String = ""
-            Dim iisbd As String = ""
+            Dim key As String = ""
             Dim tagfield As String = ""
             Dim datafield As String = ""
             Dim rec_tag As String = ""
@@ -285,7 +285,7 @@ Public Class label
             Dim appendart() As String = ",,,,,,,".Split(",")
             Dim appendary() As String = appendart
             Dim pt As New ArrayList
-            Dim issp As Integer = 0
+            Dim line_no As Integer = 0
             Dim no_of_lines As Integer = 0
             Dim rowend As Boolean = True
             Dim holdervar() As String
@@ -311,25 +311,25 @@ Public Class label
                 holdervar = null_array.Substring(0, null_array.Length - 1).Split(",")
                 For Each sa As String In subfields
                     If Not sa.Trim = "" Then
-                        romano = sa.Substring(0, 1)
-                        iisbd = rec_tag & romano
-                        If no_show_hashTable.ContainsKey(iisbd) Then
-                            If no_show_hashTable(iisbd) = sa.Substring(1).Trim Then
+                        subcode = sa.Substring(0, 1)
+                        key = rec_tag & subcode
+                        If no_show_hashTable.ContainsKey(key) Then
+                            If no_show_hashTable(key) = sa.Substring(1).Trim Then
                             Else
-                                If tag_hashTable.ContainsKey(iisbd) Then
-                                    If Not holdervar(seq_hashTable(iisbd)).Trim = "" Then
-                                        holdervar(seq_hashTable(iisbd)) = holdervar(seq_hashTable(iisbd)) + "$" + sa.Substring(1)
+                                If tag_hashTable.ContainsKey(key) Then
+                                    If Not holdervar(seq_hashTable(key)).Trim = "" Then
+                                        holdervar(seq_hashTable(key)) = holdervar(seq_hashTable(key)) + "$" + sa.Substring(1)
                                     Else
-                                        holdervar(seq_hashTable(iisbd)) = sa
+                                        holdervar(seq_hashTable(key)) = sa
                                     End If
                                 End If
                             End If
                         Else
-                            If tag_hashTable.ContainsKey(iisbd) Then
-                                If Not holdervar(seq_hashTable(iisbd)).Trim = "" Then
-                                    holdervar(seq_hashTable(iisbd)) = holdervar(seq_hashTable(iisbd)) + "$" + sa.Substring(1)
+                            If tag_hashTable.ContainsKey(key) Then
+                                If Not holdervar(seq_hashTable(key)).Trim = "" Then
+                                    holdervar(seq_hashTable(key)) = holdervar(seq_hashTable(key)) + "$" + sa.Substring(1)
                                 Else
-                                    holdervar(seq_hashTable(iisbd)) = sa
+                                    holdervar(seq_hashTable(key)) = sa
                                 End If
                             End If
                         End If
@@ -339,12 +339,12 @@ Public Class label
                 datafield = ""
                 For Each sa As String In holdervar
                     If Not sa.Trim = "" Then
-                        romano = sa.Substring(0, 1)
+                        subcode = sa.Substring(0, 1)
                         tagfield = sa.Substring(1)
-                        iisbd = rec_tag & romano
+                        key = rec_tag & subcode
                         Dim brr() As String = tagfield.Split("$")
                         For Each br As String In brr
-                            If tag_hashTable.ContainsKey(iisbd) Then
+                            If tag_hashTable.ContainsKey(key) Then
                                 If line_enter = "False" Then
                                     For i As Integer = 1 To total_rec - 1
                                         If appendary(i) = "" Then
@@ -389,13 +389,13 @@ Public Class label
                                     End If
 
                                 End If
-                                Console.WriteLine("tag = {0};data = {1}=== {2};", iisbd, sa, br)
+                                Console.WriteLine("tag = {0};data = {1}=== {2};", key, sa, br)
                             End If
                         Next
                     End If
                 Next
                 If rowend Then
-                    issp = 0
+                    line_no = 0
                     no_of_lines = 0
                     addtional_br = ""
                     If appendary(5).Trim = "" Then
@@ -415,12 +415,12 @@ Public Class label
                         Else
                             det = det & "&nbsp;"
                         End If
-                        If issp = 0 Then
+                        If line_no = 0 Then
                             datafield = addtional_br & det
                         Else
                             datafield = datafield & "<BR>" & det
                         End If
-                        issp = issp + 1
+                        line_no = line_no + 1
                     Next
                     If Not datafield = "" Then
                         datafield = "<TD>" + datafield & "</TD>" & vbCrLf
@@ -451,18 +451,18 @@ Public Class label
     Public Function get_para_hashtable(ByVal para As String, ByRef first_line_null As String) As Dictionary(Of String, String)
         Dim tmpary() As String
         Dim tmp() As String
-        Dim iisbd As String
-        Dim permaid As String
-        Dim bublic As String
+        Dim tag As String
+        Dim key As String
+        Dim item As String
         Dim tmp_seq As Integer
         para = para.Replace("!!#=#!!", vbCrLf)
         ' Splitting on CR leaves each CRLF's LF at the start of the next line, which is why
         ' the keys below strip both CR and LF.
         tmpary = CType(para, String).Split(vbCr)
         tmp_seq = 0
-        iisbd = ""
-        permaid = "'"
-        bublic = ""
+        tag = ""
+        key = "'"
+        item = ""
         null_array = ""
         tag_hashTable.Clear()
         seq_hashTable.Clear()
@@ -473,30 +473,30 @@ Public Class label
                 tmp = sa.Split(";")
                 For cx As Integer = 0 To tmp.Length - 1
                     If cx = 0 Then
-                        iisbd = tmp(cx).Replace(vbLf, "")
-                        If Not repair_hashTable.ContainsKey(iisbd) Then
-                            repair_hashTable.Add(iisbd, iisbd)
+                        tag = tmp(cx).Replace(vbLf, "")
+                        If Not repair_hashTable.ContainsKey(tag) Then
+                            repair_hashTable.Add(tag, tag)
                         End If
                     Else
                         If cx = 1 Then
-                            bublic = tmp(cx)
-                            permaid = (iisbd & bublic).Replace(vbLf, "")
-                            permaid = permaid.Replace(vbCr, "")
-                            tag_hashTable.Add(permaid, permaid)
+                            item = tmp(cx)
+                            key = (tag & item).Replace(vbLf, "")
+                            key = key.Replace(vbCr, "")
+                            tag_hashTable.Add(key, key)
                             ' One comma per subfield position sizes the slot arrays.
                             null_array = null_array & ","
                             ' The position is the index of the line among non-blank lines. It
                             ' is stored as text and converted back when used as an array
                             ' index.
-                            seq_hashTable.Add(permaid, tmp_seq)
-                            Console.WriteLine("{0};", permaid)
+                            seq_hashTable.Add(key, tmp_seq)
+                            Console.WriteLine("{0};", key)
                         Else
                             If cx = 2 Then
-                                bublic = tmp(cx)
+                                item = tmp(cx)
                                 Dim add_null As Integer
                                 If tmp_seq = 0 Then
                                     If tmp(1) = "!" Then
-                                        If bublic = "#" Then
+                                        If item = "#" Then
                                             add_null = 1
                                         Else
                                             add_null = 0
@@ -512,9 +512,9 @@ Public Class label
                                 If add_null Then
                                     first_line_null = "&nbsp;"
                                 End If
-                                bublic = bublic.Replace(vbLf, "")
-                                bublic = bublic.Replace(vbCr, "")
-                                no_show_hashTable.Add(permaid, bublic)
+                                item = item.Replace(vbLf, "")
+                                item = item.Replace(vbCr, "")
+                                no_show_hashTable.Add(key, item)
                             End If
                         End If
                     End If
