@@ -117,10 +117,10 @@ Public Class book
                                         If repair_hashTable.ContainsKey(tag) Then
                                             If repair_hashTable(tag) = "F" Then
                                             ElseIf repair_hashTable(tag) = "S" Then
-                                                str_array(seq_hashTable(tag)) = DirectCast(str_array(seq_hashTable(tag)), String) & vbTab & data
+                                                str_array(seq_hashTable(tag)) = str_array(seq_hashTable(tag)) & vbTab & data
                                             End If
                                         Else
-                                            str_array(seq_hashTable(tag)) = DirectCast(str_array(seq_hashTable(tag)), String) & " " & data
+                                            str_array(seq_hashTable(tag)) = str_array(seq_hashTable(tag)) & " " & data
                                         End If
                                     End If
                                     ' Writes every matched subfield to the console.
@@ -154,10 +154,10 @@ Public Class book
                                     If repair_hashTable.ContainsKey(tag) Then
                                         If repair_hashTable(tag) = "F" Then
                                         ElseIf repair_hashTable(tag) = "S" Then
-                                            str_array(seq_hashTable(tag)) = DirectCast(str_array(seq_hashTable(tag)), String) & vbTab & data
+                                            str_array(seq_hashTable(tag)) = str_array(seq_hashTable(tag)) & vbTab & data
                                         End If
                                     Else
-                                        str_array(seq_hashTable(tag)) = DirectCast(str_array(seq_hashTable(tag)), String) & " " & data
+                                        str_array(seq_hashTable(tag)) = str_array(seq_hashTable(tag)) & " " & data
                                     End If
                                 End If
                                 Console.WriteLine("tag = {0};data = {1}=== {2};", tag, val, data)
@@ -262,10 +262,10 @@ Public Class book
                                         If repair_hashTable.ContainsKey(tag) Then
                                             If repair_hashTable(tag) = "F" Then
                                             ElseIf repair_hashTable(tag) = "S" Then
-                                                str_array(seq_hashTable(tag)) = DirectCast(str_array(seq_hashTable(tag)), String) & vbTab & data
+                                                str_array(seq_hashTable(tag)) = str_array(seq_hashTable(tag)) & vbTab & data
                                             End If
                                         Else
-                                            str_array(seq_hashTable(tag)) = DirectCast(str_array(seq_hashTable(tag)), String) & " " & data
+                                            str_array(seq_hashTable(tag)) = str_array(seq_hashTable(tag)) & " " & data
                                         End If
                                     End If
                                     Console.WriteLine("tag = {0};data = {1}=== {2};", tag, val, data)
@@ -294,10 +294,10 @@ Public Class book
                                 If repair_hashTable.ContainsKey(tag) Then
                                     If repair_hashTable(tag) = "F" Then
                                     ElseIf repair_hashTable(tag) = "S" Then
-                                        str_array(seq_hashTable(tag)) = DirectCast(str_array(seq_hashTable(tag)), String) & vbTab & data
+                                        str_array(seq_hashTable(tag)) = str_array(seq_hashTable(tag)) & vbTab & data
                                     End If
                                 Else
-                                    str_array(seq_hashTable(tag)) = DirectCast(str_array(seq_hashTable(tag)), String) & " " & data
+                                    str_array(seq_hashTable(tag)) = str_array(seq_hashTable(tag)) & " " & data
                                 End If
                             End If
                             Console.WriteLine("tag = {0};data = {1}=== {2};", tag, val, data)

@@ -458,7 +458,7 @@ Public Class label
         para = para.Replace("!!#=#!!", vbCrLf)
         ' Splitting on CR leaves each CRLF's LF at the start of the next line, which is why
         ' the keys below strip both CR and LF.
-        tmpary = CType(para, String).Split(vbCr)
+        tmpary = para.Split(vbCr)
         tmp_seq = 0
         tag = ""
         key = "'"
