@@ -1,4 +1,5 @@
 Imports System.IO
+Imports ralbemex.String
 
 Public Class ConversionTests
     <Fact>
@@ -45,7 +46,7 @@ Public Class ConversionTests
         Convert(main.i2m_TSM)
         Convert(main.m2r_TSM)
         Convert(main.r2i_TSM)
-        Assert.Equal(File.ReadAllText(iso, Bytes) & ChrW(26), File.ReadAllText(iso & "_marc.rda.iso", Bytes))
+        Assert.Equal(File.ReadAllText(iso, Bytes) & marc2iso.FILEEND, File.ReadAllText(iso & "_marc.rda.iso", Bytes))
         Assert.Equal("", File.ReadAllText(Path.Combine(Folder, "rpt", "utf8.iso_marc.rda.can_not_iso2709")))
         main.Close()
     End Sub
@@ -68,7 +69,7 @@ Public Class ConversionTests
         Convert(main.m2r_TSM)
         Convert(main.r2i_TSM)
         Dim records As String = File.ReadAllText(Path.Combine(dir, "b.iso"), Bytes)
-        Assert.Equal(records & records & ChrW(26), File.ReadAllText(Path.Combine(dir, "all_dir_marc.rda.iso"), Bytes))
+        Assert.Equal(records & records & marc2iso.FILEEND, File.ReadAllText(Path.Combine(dir, "all_dir_marc.rda.iso"), Bytes))
         main.Close()
     End Sub
 
@@ -86,8 +87,8 @@ Public Class ConversionTests
         Convert(main.i2m_TSM)
         Convert(main.m2r_TSM)
         Convert(main.r2i_TSM)
-        Assert.Equal(500, File.ReadAllText(iso & "_marc.rda_500_1.iso", Bytes).Split(ChrW(29)).Length - 1)
-        Assert.Equal(10, File.ReadAllText(iso & "_marc.rda_500_2.iso", Bytes).Split(ChrW(29)).Length - 1)
+        Assert.Equal(500, File.ReadAllText(iso & "_marc.rda_500_1.iso", Bytes).Split(marc2iso.RECEND).Length - 1)
+        Assert.Equal(10, File.ReadAllText(iso & "_marc.rda_500_2.iso", Bytes).Split(marc2iso.RECEND).Length - 1)
         Assert.False(File.Exists(iso & "_marc.rda_500_3.iso"))
         main.Close()
     End Sub

@@ -18,7 +18,7 @@ Public Class LibraryTests
         Dim text As String = New iso2marc().b(sample)
         Assert.StartsWith("=LDR  00312cam a2200121 a 4500" & vbCrLf & "=001  A0001" & vbCrLf & "=008  200101s2020\\\\ch\a", text)
         Assert.Contains(vbCrLf & "=500  \\$a" & Bytes.GetString(Encoding.UTF8.GetBytes("定價")) & " {dollar}100" & vbCrLf, text)
-        Assert.Equal(sample & ChrW(26), Iso(text.Split({vbCrLf}, StringSplitOptions.None)))
+        Assert.Equal(sample & marc2iso.FILEEND, Iso(text.Split({vbCrLf}, StringSplitOptions.None)))
     End Sub
 
     <Fact>

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports ralbemex.String
 
 Public Class ReportTests
     ''' <summary>The report window the last click opened.</summary>
@@ -46,7 +47,7 @@ Public Class ReportTests
     <Fact>
     Public Sub Folder_reports_are_picked_in_a_list()
         Dim dir As String = Samples("utf8.iso")
-        Dim bad As String = "00060cam a22abcde a 4500" & "245000600000" & ChrW(30) & "10" & ChrW(31) & "aX" & ChrW(30) & ChrW(29)
+        Dim bad As String = "00060cam a22abcde a 4500" & "245000600000" & marc2iso.FLDEND & "10" & marc2iso.SUBFLD & "aX" & marc2iso.FLDEND & marc2iso.RECEND
         File.WriteAllText(Path.Combine(dir, "bad.iso"), bad, Bytes)
         Dim main As RDA.main_frm = Target(dir)
         Convert(main.i2m_TSM)
@@ -63,7 +64,7 @@ Public Class ReportTests
         End Using
         Assert.Equal({"bad.iso", "utf8.iso"}, listed.OrderBy(Function(name) name).ToArray())
         Dim report As RDA.rpt_frm = Shown()
-        Assert.Equal("record 1: " & bad.TrimEnd(ChrW(29)) & vbCrLf, report.rtb_log.Text)
+        Assert.Equal("record 1: " & bad.TrimEnd(marc2iso.RECEND) & vbCrLf, report.rtb_log.Text)
         Using dialogs As New Dialogs(Sub(f)
                                          ' The one row listed, current as the list opens.
                                          Dim pick As RDA.use_file_frm = f

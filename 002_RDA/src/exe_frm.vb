@@ -300,7 +300,7 @@ Public Class exe_frm
     Public Const RECEND As Char = ChrW(29)
     Public Const FLDEND As Char = ChrW(30)
     Public Const SUBFLD As Char = ChrW(31)
-    Public searchLetters() As Char = {Chr(30), Chr(29)}
+    Public searchLetters() As Char = {FLDEND, RECEND}
 
 
     '處理cmd視窗資料的函數，到時候產生的資料會先進入到這個函數
@@ -493,11 +493,11 @@ Public Class exe_frm
                     Dim input As String = ""
                     input = sr.ReadLine()
                     sr.Close()
-                    ' searchLetters widens to the two-character string Chr(30) & Chr(29), so the
+                    ' searchLetters widens to the two-character string FLDEND & RECEND, so the
                     ' line must hold a field terminator followed directly by a record terminator,
                     ' plus a subfield delimiter. The first five characters, the record length,
                     ' must also parse above zero, e.g. "01234" gives 1234.
-                    If input.Contains(searchLetters) And input.Contains(Chr(31)) And CInt(input.Substring(0, 5)) > 0 Then
+                    If input.Contains(searchLetters) And input.Contains(SUBFLD) And CInt(input.Substring(0, 5)) > 0 Then
                     Else
                         check_file_name = "非ISO 2709，這邊不處理"
                     End If
