@@ -1,4 +1,3 @@
-Imports System.Drawing.SystemIcons
 Imports System.Drawing.SystemColors
 Imports System.IO
 Imports System.Text
@@ -118,7 +117,7 @@ Public Class exe_frm
         Me.MaximumSize = New System.Drawing.Size(550, 500)
 
         GroupBox1.Visible = True
-        My.Application.DoEvents()
+        Application.DoEvents()
 
 
         btn_process.Enabled = False
@@ -126,7 +125,7 @@ Public Class exe_frm
         Me.Cursor = Cursors.WaitCursor
         btn_close.Enabled = False
         btn_process.Enabled = False
-        My.Application.DoEvents()
+        Application.DoEvents()
 
         Dim cmd_line As String = ""
         Dim database_dir As String = ""
@@ -165,7 +164,7 @@ Public Class exe_frm
         MyDos.StandardInput.WriteLine("""" & My.Settings.app_path & "\do.bat""")
         ' The exit makes cmd end after do.bat, which raises Exited and ends the wait loop.
         MyDos.StandardInput.WriteLine("exit")
-        My.Application.DoEvents() '讓image和Text可即時更新
+        Application.DoEvents() '讓image和Text可即時更新
         MyDos.BeginOutputReadLine()
         ' The error stream is read too, or a converter that writes much there fills its pipe and
         ' cmd never ends.
@@ -176,7 +175,7 @@ Public Class exe_frm
         Do While Not eventHandled
             elapsedTime += 100
             If elapsedTime > 90000000000L Then Exit Do
-            My.Application.DoEvents()
+            Application.DoEvents()
             Thread.Sleep(100)
         Loop
 
